@@ -1,0 +1,8 @@
+Public NotInheritable Class LogSettings
+    Inherits ModuleBase
+
+    Public Sub New()
+        ' Passes an empty string to the ModuleBase constructor; adds nothing else.
+        MyBase.New("")
+    End Sub
+End Class

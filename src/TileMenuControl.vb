@@ -1,0 +1,27 @@
+Public NotInheritable Class TileMenuControl
+	''' ======================================================================================================================
+	''' <summary>
+	''' Inizializzazione.
+	''' </summary>
+	Public Sub New()
+		' Must run first: it assigns the WithEvents tiles, which attaches the Handles handlers
+		' below.
+		Me.InitializeComponent()
+	End Sub
+	Private Sub TtiUtenti_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles tiUtenti.ItemClick
+		Startup.GetMainForm().TabContainerManager.ActivateContainer(Startup.GetMainForm().cnGestioneUtenti)
+	End Sub
+	Private Sub TileItemAziende_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles tiAziende.ItemClick
+		Startup.GetMainForm().TabContainerManager.ActivateContainer(Startup.GetMainForm().cnGestioneAziende)
+	End Sub
+	''' <summary>
+	''' Bound to TileItem46, the DbaseUpdates tile, by its Handles clause, not by the method name.
+	''' </summary>
+	Private Sub TileItem60_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles TileItem46.ItemClick
+		Startup.GetMainForm().ApriAggiornamenti("Database Updates")
+	End Sub
+	Private Sub TileItemSoftwareUpdates_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles tiSoftwareUpdates.ItemClick
+		Startup.GetMainForm().ApriAggiornamenti("Software Updates")
+	End Sub
+
+End Class
