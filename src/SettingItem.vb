@@ -1,0 +1,3 @@
+''' <summary>The setting carried by SettingChangedEventArgs.</summary>
+Public NotInheritable Class SettingItem
+End Class
