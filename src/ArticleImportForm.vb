@@ -24,8 +24,8 @@ Public NotInheritable Class ArticleImportForm
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Startup.GetMainForm().showWaitOnlyText()
-        Startup.GetMainForm().writeWaitText("Cancella eventuali valori precedenti ... ...")
+        Startup.GetMainForm().showWaitForm()
+        Startup.GetMainForm().setWaitDescription("Cancella eventuali valori precedenti ... ...")
         '
         ' cancello i records che potrebbero essere rimasti indietro
         '
@@ -174,8 +174,8 @@ Public NotInheritable Class ArticleImportForm
             '
             ' importa finalmente gli articoli importando il file Excel
             '
-            Startup.GetMainForm().showWaitOnlyText()
-            Startup.GetMainForm().writeWaitText("Importa dal file Excel ... ...")
+            Startup.GetMainForm().showWaitForm()
+            Startup.GetMainForm().setWaitDescription("Importa dal file Excel ... ...")
             '
             ' carica in generale ...
             '
@@ -198,10 +198,10 @@ Public NotInheritable Class ArticleImportForm
             For iRow = 1 To maxRows - 1
                 ' Shows progress against the used row count, including the header row. For
                 ' example, "riga: 1/101" is shown for 100 data rows.
-                Startup.GetMainForm().writeToSb(String.Format("riga: {0}/{1}", iRow, maxRows))
+                Startup.GetMainForm().setWaitDescription(String.Format("riga: {0}/{1}", iRow, maxRows))
                 curRow = Me.Spreadsheet.ActiveWorksheet.Rows(iRow)
 
-                If NativeLibraryLoader.CheckLicense() = NativeLibraryLoader.LicenseStatus.Licensed Then
+                If NativeLibraryLoader.CheckLicense() = NativeLibraryLoader.LicenseStatus.Valid Then
                 Else
                     '
                     '
@@ -296,6 +296,6 @@ Public NotInheritable Class ArticleImportForm
 
     Private Sub frmOptions_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         ' Hides the wait panel opened in the constructor once the form is on screen.
-        Startup.GetMainForm().hideWait()
+        Startup.GetMainForm().closeWaitForm()
     End Sub
 End Class

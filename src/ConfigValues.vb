@@ -7,18 +7,18 @@ Friend NotInheritable Class ConfigValues
     End Function
 
     Shared Function GetConnectionLimit() As Integer
-        Return DnsSettingsProvider.GetSettings().getValue("", 10, "")
+        Return DnsSettingsProvider.GetSettings().getValue("ConnectionLimit", 10, "")
     End Function
 
     Shared Sub SetConnectionLimit(ByVal Newvalue As Integer)
         ' Clamps to the range 10 to 20 before storing, so 25 is saved as 20.
         If Newvalue < 10 Then Newvalue = 10
         If Newvalue > 20 Then Newvalue = 20
-        DnsSettingsProvider.GetSettings().setValue("", CStr(Newvalue), "")
+        DnsSettingsProvider.GetSettings().setValue("ConnectionLimit", CStr(Newvalue), "")
     End Sub
 
     Shared Function GetRetryInterval() As Decimal
-        Return DnsSettingsProvider.GetSettings().getValue("", 1.5D, "") '-- ATTENTION: because the user counts from 1 to 10!!!
+        Return DnsSettingsProvider.GetSettings().getValue("RetryInterval", 1.5D, "") '-- ATTENTION: because the user counts from 1 to 10!!!
     End Function
 
     Shared Sub SetRetryInterval(value As Decimal)
@@ -27,15 +27,15 @@ Friend NotInheritable Class ConfigValues
         If value > 10 Then value = 10
         ' Stores half the clamped input, so 7 is saved as 3.5 and the stored range is 1 to 5.
         value = Decimal.Divide(value, 2)
-        DnsSettingsProvider.GetSettings().setValue("", CStr(value), "") '-- ATTENTION: because the user counts from 1 to 10!!!
+        DnsSettingsProvider.GetSettings().setValue("RetryInterval", CStr(value), "") '-- ATTENTION: because the user counts from 1 to 10!!!
     End Sub
 
     Shared Function GetProxyHost() As String
-        Return DnsSettingsProvider.GetSettings().getValue("", "EUR", "")
+        Return DnsSettingsProvider.GetSettings().getValue("ProxyHost", "EUR", "")
     End Function
 
     Shared Sub SetProxyHost(NewString As String)
-        DnsSettingsProvider.GetSettings().setValue("", NewString, "")
+        DnsSettingsProvider.GetSettings().setValue("ProxyHost", NewString, "")
     End Sub
 #End Region
 End Class

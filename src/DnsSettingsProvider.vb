@@ -6,6 +6,8 @@ Friend NotInheritable Class DnsSettingsProvider
     m_Dn = Nothing
   End Sub
   Private Shared m_Dn As DNSettings
+  ''' <summary>Chiave delle impostazioni dell'utente (layout di frmLetture).</summary>
+  Friend Const cstUtente As String = "tipoLayout"
 #Region " Settings comuni "
   ''' <summary>
   ''' The registry-backed instance is created once and shared. Each call resets its path to the

@@ -46,7 +46,7 @@ Public NotInheritable Class LicenseStatusPanel
         ' licence.
         Try
             Dim m As New LicenseClient(NativeLibraryLoader.GetProductId(), NativeLibraryLoader.GetExtractedPath())
-            lic = m.VerificaLicenza(20, 14, True, False)
+            lic = m.VerifyLicense(20, 14, True, False)
         Catch
             lic = CheckResult.INVALIDA
             _isValid = False

@@ -23,7 +23,7 @@ Partial Public NotInheritable Class NativeLibraryLoader
         Dim status As CheckResult = CheckResult.Failed
         Try
             Dim client As New LicenseClient(GetProductId(), GetExtractedPath())
-            status = client.hk(20UI, 14UI, True, False)
+            status = client.VerifyLicense(20UI, 14UI, True, False)
         Catch ex As Exception
             status = CheckResult.Failed
             Return LicenseStatus.Invalid

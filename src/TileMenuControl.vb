@@ -9,19 +9,19 @@ Public NotInheritable Class TileMenuControl
 		Me.InitializeComponent()
 	End Sub
 	Private Sub TtiUtenti_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles tiUtenti.ItemClick
-		Startup.GetMainForm().TabContainerManager.ActivateContainer(Startup.GetMainForm().cnGestioneUtenti)
+		Startup.GetMainForm().View.ActivateContainer(Startup.GetMainForm().ReadingsPage)
 	End Sub
 	Private Sub TileItemAziende_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles tiAziende.ItemClick
-		Startup.GetMainForm().TabContainerManager.ActivateContainer(Startup.GetMainForm().cnGestioneAziende)
+		Startup.GetMainForm().View.ActivateContainer(Startup.GetMainForm().MainTileContainer)
 	End Sub
 	''' <summary>
 	''' Bound to TileItem46, the DbaseUpdates tile, by its Handles clause, not by the method name.
 	''' </summary>
 	Private Sub TileItem60_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles TileItem46.ItemClick
-		Startup.GetMainForm().ApriAggiornamenti("Database Updates")
+		Startup.GetMainForm().openChildForm("frmLetture")
 	End Sub
 	Private Sub TileItemSoftwareUpdates_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles tiSoftwareUpdates.ItemClick
-		Startup.GetMainForm().ApriAggiornamenti("Software Updates")
+		Startup.GetMainForm().openChildForm("frmSettings")
 	End Sub
 
 End Class

@@ -37,8 +37,8 @@ Public Class frmImpNuoviArticoli
         Using sess As New Session()
 
             '-----------------------------------------------------
-            Startup.GetMainForm().mostraAttesa()
-            Startup.GetMainForm().aggDescrizione("Inizializzazione database in corso")
+            Startup.GetMainForm().showWaitForm()
+            Startup.GetMainForm().setWaitDescription("Inizializzazione database in corso")
 
             Dim oArt As New articolo(sess)
 
@@ -65,7 +65,7 @@ Public Class frmImpNuoviArticoli
                 '-----------------------------------------------------
                 cnt += 1
                 ' For example, the third of ten rows shows "Importazione articolo 3 di 10".
-                Startup.GetMainForm().aggDescrizione(String.Format("Importazione articolo {0} di {1}", cnt, recCount))
+                Startup.GetMainForm().setWaitDescription(String.Format("Importazione articolo {0} di {1}", cnt, recCount))
                 '-----------------------------------------------------
                 artObj = New synoTro.dbInventario.articolo(sess)
                 With artObj
@@ -95,13 +95,13 @@ Public Class frmImpNuoviArticoli
                         barObj.Save()
                         numBarcodeImportati += 1
                     Catch ex As Exception
-                        Startup.GetMainForm().Close()
+                        Startup.GetMainForm().closeWaitForm()
                         Dim msg As String = "Impossibile aggiungere il barcode " & artObj.idArticolo & " - " & objEn.barcode & " all'articolo "
                         Dim errHandler As New clsErrorHandler("importaNuoviArticoli", ex, msg)
                         errHandler.handleError(True)
                         ' The wait display is shown again after the error so the remaining rows
                         ' keep reporting progress.
-                        Startup.GetMainForm().mostraAttesa()
+                        Startup.GetMainForm().showWaitForm()
                     End Try
 
                 End If
@@ -109,7 +109,7 @@ Public Class frmImpNuoviArticoli
             '-----------------------------------------------------
         End Using
 
-        Startup.GetMainForm().chiudiAttesa()
+        Startup.GetMainForm().closeWaitForm()
         ' Setting DialogResult closes the modal dialog.
         Me.DialogResult = DialogResult.OK
         '-----------------------------------------------------
@@ -133,6 +133,6 @@ Public Class frmImpNuoviArticoli
     Dim numBarcodeImportati As Integer = 0
 
     Private Sub frmImpNuoviArticoli_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        Startup.GetMainForm().chiudiAttesa()
+        Startup.GetMainForm().closeWaitForm()
     End Sub
 End Class

@@ -1,5 +1,5 @@
 Partial Class frmLetture
-    Inherits Global.MainForm
+    Inherits MainForm
 
     'NOTA: la procedura che segue è richiesta da Progettazione Windows Form
     'Può essere modificata in Progettazione Windows Form.  
@@ -25,7 +25,7 @@ Partial Class frmLetture
         Me.FilterButton = New DevExpress.XtraEditors.SimpleButton()
         Me.DeleteButton = New DevExpress.XtraEditors.SimpleButton()
         Me.CancelButton = New DevExpress.XtraEditors.SimpleButton()
-        Me.Scanner = New Global.NumericKeypad()
+        Me.Scanner = New NumericKeypad()
         Me.CloseButton = New DevExpress.XtraEditors.SimpleButton()
         Me.ReadingsGrid = New DevExpress.XtraGrid.GridControl()
         Me.ReadingList = New DevExpress.Xpo.XPCollection(Me.components)
@@ -550,7 +550,7 @@ Partial Class frmLetture
     Friend WithEvents CloseButton As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents CloseButtonItem As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents SpacerItem As DevExpress.XtraLayout.EmptySpaceItem
-    Friend WithEvents Scanner As Global.NumericKeypad
+    Friend WithEvents Scanner As NumericKeypad
     Friend WithEvents ScannerItem As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents TopSplitter As DevExpress.XtraLayout.SplitterItem
     Friend WithEvents CancelButton As DevExpress.XtraEditors.SimpleButton

@@ -53,14 +53,14 @@ Public Class frmLetture
         Else
             ' A barcode match takes priority. Only when none is found is the text tried,
             ' upper-cased, as an article code.
-            Dim qr As dbInventario.barcode = DataSession.FindObject(Of dbInventario.barcode)(CriteriaOperator.Parse("barcode.gid = ?", SearchEdit.Text))
+            Dim qr As dbInventario.barcode = DataSession.FindObject(Of dbInventario.barcode)(CriteriaOperator.Parse("codiceABarre = ?", SearchEdit.Text))
             If Not qr Is Nothing Then
                 ArticleLookup.EditValue = qr.idArticolo.gid
                 QuantityEdit.SelectAll()
                 QuantityEdit.Focus()
             Else
                 Dim a As dbInventario.articolo = _
-                DataSession.FindObject(Of dbInventario.articolo)(CriteriaOperator.Parse("articolo.idArticolo = ?", SearchEdit.Text.ToUpper))
+                DataSession.FindObject(Of dbInventario.articolo)(CriteriaOperator.Parse("idArticolo = ?", SearchEdit.Text.ToUpper))
                 If a Is Nothing Then
                     ArticleLookup.EditValue = Nothing
                     SearchEdit.SelectAll()

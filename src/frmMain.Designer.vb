@@ -94,7 +94,7 @@ Partial Class frmMain
         'MainTileContainer
         '
         Me.MainTileContainer.Caption = ResourceStrings.GetString(1331776490)
-        Me.MainTileContainer.Items.AddRange(New DevExpress.XtraBars.Docking2010.Views.WindowsUI.BaseTile() {Me.OpenFileTile, Me.ClearReadingsTile, Me.ExportTile})
+        Me.MainTileContainer.Items.AddRange(New DevExpress.XtraBars.Docking2010.Views.WindowsUI.BaseTile() {Me.ReadingsTile, Me.OpenFileTile, Me.ClearReadingsTile, Me.ExportTile})
         Me.MainTileContainer.Name = ResourceStrings.GetString(1331775518)
         Me.MainTileContainer.Parent = Me.HomePage
         '

@@ -111,7 +111,7 @@ Public Class frmMain
             ' every navigation to them.
             Dim refreshable As IStatusRefreshable = TryCast(e.Document.Control, IStatusRefreshable)
             If refreshable IsNot Nothing Then
-                refreshable.RefreshStatus()
+                refreshable.VisualizzaStato()
             End If
         End If
     End Sub
