@@ -1,0 +1,35 @@
+Imports System.IO
+Imports DevExpress.Xpo
+Imports synoTro
+
+Public Class StartTests
+    Inherits ProgramTest
+
+    <Fact>
+    Public Sub StartCreatesTheDatabaseAndOpensTheUnlicensedMainWindow()
+        Directory.Delete(DataDir, True)
+        Dim subtitle As String = Nothing, title As String = Nothing
+        Ui.WhenShown(Of frmMain)(Sub(main)
+                                     subtitle = main.HomePage.Subtitle
+                                     title = main.Text
+                                     main.Close()
+                                 End Sub)
+
+        Startup.Main()
+
+        Assert.Equal("Sistema inventariale non licenziato", subtitle)
+        Assert.EndsWith(" - data di sistema: " & VersionInfo.GetModifiedDate(), title)
+        Using s As New Session(XpoDefault.GetDataLayer(AppPaths.jh(), DevExpress.Xpo.DB.AutoCreateOption.None))
+            For Each table In {"articolo", "barcode", "lettura"}
+                s.ExecuteNonQuery("SELECT count(*) FROM " & table)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LicenceCheckGivesInvalidUnderTheRefusingClient()
+        Assert.Equal(NativeLibraryLoader.LicenseStatus.Invalid, NativeLibraryLoader.CheckLicense())
+        Assert.True(NativeLibraryLoader.IsSuccessStatus(CheckResult.SuccessGracePeriod))
+        Assert.False(NativeLibraryLoader.IsSuccessStatus(CheckResult.Expired))
+    End Sub
+End Class
