@@ -86,7 +86,7 @@ Partial Class frmSettings
         Me.LayoutTypeRadio.Location = New System.Drawing.Point(139, 197)
         Me.LayoutTypeRadio.Name = "rgLayoutGrid"
         Me.LayoutTypeRadio.Properties.Columns = 2
-        Me.LayoutTypeRadio.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem("Standard", "standard"), New DevExpress.XtraEditors.Controls.RadioGroupItem("Bande", "bande")})
+        Me.LayoutTypeRadio.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem("standard", "Standard"), New DevExpress.XtraEditors.Controls.RadioGroupItem("bande", "Bande")})
         Me.LayoutTypeRadio.Size = New System.Drawing.Size(539, 34)
         Me.LayoutTypeRadio.StyleController = Me.MainLayout
         Me.LayoutTypeRadio.TabIndex = 19
