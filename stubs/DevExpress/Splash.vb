@@ -1,0 +1,215 @@
+' Stand-in for DevExpress XtraSplashScreen and XtraWaitForm (outside code that can't be had): the
+' splash and wait forms are shown modeless on the UI thread and repainted on each update.
+Imports DevExpress.Utils
+Imports DevExpress.XtraEditors
+
+Namespace DevExpress.XtraSplashScreen
+
+    ''' <summary>Base of a start-up splash window.</summary>
+    Public Class SplashScreen
+        Inherits XtraForm
+
+        Public Sub New()
+            FormBorderStyle = FormBorderStyle.None
+            StartPosition = FormStartPosition.CenterScreen
+            ShowInTaskbar = False
+        End Sub
+
+        ''' <summary>Handles a command sent through SplashScreenManager.SendCommand.</summary>
+        Public Overridable Sub ProcessCommand(ByVal cmd As [Enum], ByVal arg As Object)
+        End Sub
+    End Class
+
+    ''' <summary>Shows one splash or wait form at a time and passes updates on to it.</summary>
+    Public Class SplashScreenManager
+
+        Private Shared ReadOnly _manager As New SplashScreenManager()
+        Private Shared _form As Form
+
+        Private Sub New()
+        End Sub
+
+        ''' <summary>The manager of the shown form; its calls do nothing while no form is shown.</summary>
+        Public Shared ReadOnly Property [Default] As SplashScreenManager
+            Get
+                Return _manager
+            End Get
+        End Property
+
+        Private Shared ReadOnly Property Shown As Form
+            Get
+                If _form IsNot Nothing AndAlso _form.IsDisposed Then _form = Nothing
+                Return _form
+            End Get
+        End Property
+
+        Public Shared Sub ShowForm(ByVal type As Type, ByVal useFadeIn As Boolean, ByVal useFadeOut As Boolean)
+            ShowForm(Nothing, type, useFadeIn, useFadeOut, True)
+        End Sub
+
+        ''' <summary>Shows a new form of the given type, centred on parent when there is one.</summary>
+        Public Shared Sub ShowForm(ByVal parent As Form, ByVal type As Type, ByVal useFadeIn As Boolean, ByVal useFadeOut As Boolean, ByVal throwOnError As Boolean)
+            If Shown IsNot Nothing Then
+                If throwOnError Then Throw New InvalidOperationException("A splash form is already shown.")
+                Exit Sub
+            End If
+            Dim f As Form = CType(Activator.CreateInstance(type), Form)
+            Dim onParent As Boolean = parent IsNot Nothing AndAlso Not parent.IsDisposed AndAlso parent.Visible
+            If onParent Then
+                f.StartPosition = FormStartPosition.Manual
+                Dim r As Rectangle = parent.Bounds
+                f.Location = New Point(r.X + (r.Width - f.Width) \ 2, r.Y + (r.Height - f.Height) \ 2)
+                f.Show(parent)
+            Else
+                If f.StartPosition = FormStartPosition.Manual Then
+                    Dim area As Rectangle = Screen.PrimaryScreen.WorkingArea
+                    f.Location = New Point(area.X + (area.Width - f.Width) \ 2, area.Y + (area.Height - f.Height) \ 2)
+                End If
+                f.Show()
+            End If
+            _form = f
+            f.Refresh()
+        End Sub
+
+        ''' <summary>Closes the shown splash or wait form.</summary>
+        Public Shared Sub CloseForm(ByVal throwOnError As Boolean)
+            Dim f As Form = Shown
+            If f Is Nothing Then
+                If throwOnError Then Throw New InvalidOperationException("No splash form is shown.")
+                Exit Sub
+            End If
+            _form = Nothing
+            f.Close()
+            f.Dispose()
+        End Sub
+
+        Public Sub SendCommand(ByVal cmd As [Enum], ByVal arg As Object)
+            Dim f As Form = Shown
+            If TypeOf f Is SplashScreen Then
+                CType(f, SplashScreen).ProcessCommand(cmd, arg)
+            ElseIf TypeOf f Is DevExpress.XtraWaitForm.WaitForm Then
+                CType(f, DevExpress.XtraWaitForm.WaitForm).ProcessCommand(cmd, arg)
+            Else
+                Exit Sub
+            End If
+            f.Refresh()
+        End Sub
+
+        Public Sub SetWaitFormCaption(ByVal caption As String)
+            Dim f As DevExpress.XtraWaitForm.WaitForm = TryCast(Shown, DevExpress.XtraWaitForm.WaitForm)
+            If f Is Nothing Then Exit Sub
+            f.SetCaption(caption)
+            f.Refresh()
+        End Sub
+
+        Public Sub SetWaitFormDescription(ByVal description As String)
+            Dim f As DevExpress.XtraWaitForm.WaitForm = TryCast(Shown, DevExpress.XtraWaitForm.WaitForm)
+            If f Is Nothing Then Exit Sub
+            f.SetDescription(description)
+            f.Refresh()
+        End Sub
+    End Class
+
+End Namespace
+
+Namespace DevExpress.XtraWaitForm
+
+    ''' <summary>Base of a "please wait" window; the subclass shows caption and description.</summary>
+    Public Class WaitForm
+        Inherits XtraForm
+
+        Public Sub New()
+            FormBorderStyle = FormBorderStyle.None
+            ShowInTaskbar = False
+            Padding = New Padding(1)
+        End Sub
+
+        ''' <summary>A thin frame, since the window has no border of its own.</summary>
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            ControlPaint.DrawBorder(e.Graphics, ClientRectangle, SystemColors.ControlDark, ButtonBorderStyle.Solid)
+        End Sub
+
+        Public Overridable Sub SetCaption(ByVal caption As String)
+        End Sub
+
+        Public Overridable Sub SetDescription(ByVal description As String)
+        End Sub
+
+        Public Overridable Sub ProcessCommand(ByVal cmd As [Enum], ByVal arg As Object)
+        End Sub
+    End Class
+
+    ''' <summary>Draws a caption line and a description line under it.</summary>
+    Public Class ProgressPanel
+        Inherits Control
+
+        Private _caption As String = "Please Wait"
+        Private _description As String = "Loading ..."
+
+        Public Sub New()
+            SetStyle(ControlStyles.ResizeRedraw Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.SupportsTransparentBackColor Or ControlStyles.UserPaint, True)
+            AddHandler Appearance.Changed, Sub(s, e) Appearance.ApplyTo(Me)
+            AddHandler AppearanceCaption.Changed, Sub(s, e) Invalidate()
+            AddHandler AppearanceDescription.Changed, Sub(s, e) Invalidate()
+        End Sub
+
+        Public ReadOnly Property Appearance As New AppearanceObject
+        Public ReadOnly Property AppearanceCaption As New AppearanceObject
+        Public ReadOnly Property AppearanceDescription As New AppearanceObject
+        Public Property ImageHorzOffset As Integer
+        Public Property AutoHeight As Boolean
+
+        Public Property Caption As String
+            Get
+                Return _caption
+            End Get
+            Set(ByVal value As String)
+                _caption = value
+                Invalidate()
+            End Set
+        End Property
+
+        Public Property Description As String
+            Get
+                Return _description
+            End Get
+            Set(ByVal value As String)
+                _description = value
+                Invalidate()
+            End Set
+        End Property
+
+        Private ReadOnly Property CaptionFont As Font
+            Get
+                Return If(AppearanceCaption.Font, Font)
+            End Get
+        End Property
+
+        Private ReadOnly Property DescriptionFont As Font
+            Get
+                Return If(AppearanceDescription.Font, Font)
+            End Get
+        End Property
+
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            Dim x As Integer = ImageHorzOffset
+            Dim width As Integer = Math.Max(1, ClientSize.Width - x)
+            Dim capH As Integer = TextRenderer.MeasureText(If(_caption, ""), CaptionFont).Height
+            Dim descH As Integer = TextRenderer.MeasureText(If(_description, ""), DescriptionFont, New Size(width, 0), TextFormatFlags.WordBreak).Height
+            Dim y As Integer = Math.Max(0, (ClientSize.Height - capH - descH) \ 2)
+            TextRenderer.DrawText(e.Graphics, If(_caption, ""), CaptionFont, New Rectangle(x, y, width, capH), ForeColor, TextFormatFlags.Left)
+            TextRenderer.DrawText(e.Graphics, If(_description, ""), DescriptionFont, New Rectangle(x, y + capH, width, descH), ForeColor, TextFormatFlags.Left Or TextFormatFlags.WordBreak)
+        End Sub
+
+        Public Overrides Function GetPreferredSize(ByVal proposedSize As Size) As Size
+            If Not AutoHeight Then Return MyBase.GetPreferredSize(proposedSize)
+            Dim width As Integer = Math.Max(1, Width - ImageHorzOffset)
+            Dim h As Integer = TextRenderer.MeasureText(If(_caption, ""), CaptionFont).Height +
+                               TextRenderer.MeasureText(If(_description, ""), DescriptionFont, New Size(width, 0), TextFormatFlags.WordBreak).Height
+            Return New Size(Width, h + 8)
+        End Function
+    End Class
+
+End Namespace
