@@ -1,0 +1,246 @@
+' Stand-in for DevExpress lookup editors (outside code that can't be had): values looked up in a list by ValueMember, shown by DisplayMember.
+
+Namespace DevExpress.XtraEditors.Repository
+
+    ''' <summary>Reading a lookup's DataSource: rows, their members, and the row that holds a value.</summary>
+    Friend Module LookUpData
+
+        Function Rows(ByVal dataSource As Object) As IEnumerable
+            Dim e As IEnumerable = TryCast(dataSource, IEnumerable)
+            If e Is Nothing OrElse TypeOf dataSource Is String Then Return New Object() {}
+            Return e
+        End Function
+
+        Function Member(ByVal obj As Object, ByVal name As String) As Object
+            If obj Is Nothing OrElse String.IsNullOrEmpty(name) Then Return obj
+            Dim pd As PropertyDescriptor = TypeDescriptor.GetProperties(obj).Find(name, True)
+            Return If(pd Is Nothing, Nothing, pd.GetValue(obj))
+        End Function
+
+        ''' <summary>The key a value stands for: itself, or its ValueMember when it is an object that has one.</summary>
+        Function KeyOf(ByVal value As Object, ByVal valueMember As String) As Object
+            If value Is Nothing OrElse String.IsNullOrEmpty(valueMember) Then Return value
+            Dim t As Type = value.GetType()
+            If t.IsPrimitive OrElse t.IsEnum OrElse TypeOf value Is String OrElse TypeOf value Is Guid OrElse TypeOf value Is Decimal OrElse TypeOf value Is Date Then Return value
+            Dim pd As PropertyDescriptor = TypeDescriptor.GetProperties(value).Find(valueMember, True)
+            Return If(pd Is Nothing, value, pd.GetValue(value))
+        End Function
+
+        Function SameValue(ByVal a As Object, ByVal b As Object) As Boolean
+            If a Is Nothing OrElse b Is Nothing Then Return a Is Nothing AndAlso b Is Nothing
+            If a.Equals(b) Then Return True
+            If IsNumeric(a) AndAlso IsNumeric(b) AndAlso Not TypeOf a Is String AndAlso Not TypeOf b Is String Then Return CDec(a) = CDec(b)
+            Return String.Equals(a.ToString(), b.ToString(), StringComparison.OrdinalIgnoreCase)
+        End Function
+
+        ''' <summary>The row whose ValueMember equals value (value may be the key itself or an object carrying it).</summary>
+        Function FindRow(ByVal dataSource As Object, ByVal valueMember As String, ByVal value As Object) As Object
+            If value Is Nothing Then Return Nothing
+            Dim key As Object = KeyOf(value, valueMember)
+            For Each row As Object In Rows(dataSource)
+                If row Is value OrElse SameValue(Member(row, valueMember), key) Then Return row
+            Next
+            Return Nothing
+        End Function
+
+        Function TextOf(ByVal row As Object, ByVal displayMember As String) As String
+            Dim v As Object = Member(row, displayMember)
+            Return If(v Is Nothing, "", v.ToString())
+        End Function
+    End Module
+
+    ''' <summary>A grid cell editor that shows, for the cell's value, the DisplayMember of the matching DataSource row.</summary>
+    Public Class RepositoryItemLookUpEdit
+        Inherits RepositoryItemButtonEdit
+
+        Public ReadOnly Property Columns As New List(Of DevExpress.XtraEditors.Controls.LookUpColumnInfo)
+        Public Property DataSource As Object
+        Public Property DisplayMember As String = ""
+        Public Property ValueMember As String = ""
+        Public Property NullText As String = ""
+
+        Private _index As Dictionary(Of Object, Object)
+        Private _indexedSource As Object
+
+        Friend Function GetDisplayText(ByVal value As Object) As String
+            If value Is Nothing OrElse IsDBNull(value) Then Return If(NullText, "")
+            Dim row As Object = Nothing
+            If Not RowIndex().TryGetValue(LookUpData.KeyOf(value, ValueMember), row) Then row = LookUpData.FindRow(DataSource, ValueMember, value)
+            Return If(row Is Nothing, "", LookUpData.TextOf(row, DisplayMember))
+        End Function
+
+        ''' <summary>The rows by their ValueMember, kept until the DataSource changes.</summary>
+        Private Function RowIndex() As Dictionary(Of Object, Object)
+            If _index IsNot Nothing AndAlso _indexedSource Is DataSource Then Return _index
+            Dim old As IBindingList = TryCast(_indexedSource, IBindingList)
+            If old IsNot Nothing Then RemoveHandler old.ListChanged, AddressOf SourceChanged
+            _indexedSource = DataSource
+            Dim bl As IBindingList = TryCast(DataSource, IBindingList)
+            If bl IsNot Nothing Then AddHandler bl.ListChanged, AddressOf SourceChanged
+            _index = New Dictionary(Of Object, Object)
+            For Each row As Object In LookUpData.Rows(DataSource)
+                Dim key As Object = LookUpData.Member(row, ValueMember)
+                If key IsNot Nothing AndAlso Not _index.ContainsKey(key) Then _index(key) = row
+            Next
+            Return _index
+        End Function
+
+        Private Sub SourceChanged(ByVal sender As Object, ByVal e As ListChangedEventArgs)
+            _index = Nothing
+        End Sub
+
+        Friend Function DisplayTexts() As List(Of String)
+            Dim texts As New List(Of String)
+            For Each row As Object In LookUpData.Rows(DataSource)
+                texts.Add(LookUpData.TextOf(row, DisplayMember))
+            Next
+            Return texts
+        End Function
+
+        Friend Function FindRowByText(ByVal text As String) As Object
+            If String.IsNullOrEmpty(text) Then Return Nothing
+            For Each row As Object In LookUpData.Rows(DataSource)
+                If LookUpData.TextOf(row, DisplayMember) = text Then Return row
+            Next
+            Return Nothing
+        End Function
+
+        Friend Function ValueOf(ByVal row As Object) As Object
+            Return LookUpData.Member(row, ValueMember)
+        End Function
+    End Class
+
+    ''' <summary>Settings of a GridLookUpEdit: its rows, members, and the view its popup shows them in.</summary>
+    Public Class RepositoryItemGridLookUpEdit
+        Inherits RepositoryItemButtonEdit
+
+        Public Property DataSource As Object
+        Public Property DisplayMember As String = ""
+        Public Property ValueMember As String = ""
+        Public Property PopupView As DevExpress.XtraGrid.Views.Grid.GridView
+        Public Property PopupFormSize As Size
+    End Class
+
+End Namespace
+
+Namespace DevExpress.XtraEditors
+
+    ''' <summary>
+    ''' A button edit whose button drops down a grid of Properties.DataSource rows; picking a row sets
+    ''' EditValue to its ValueMember and the text to its DisplayMember.
+    ''' </summary>
+    Public Class GridLookUpEdit
+        Inherits ButtonEdit
+
+        Private _value As Object
+        Private _showing As Boolean
+        Private _popup As Form
+
+        Public Event QueryPopUp As CancelEventHandler
+
+        Public Sub New()
+            AddHandler ButtonClick, AddressOf OnButtonPressed
+            For Each c As Control In Controls
+                Dim box As TextBoxMaskBox = TryCast(c, TextBoxMaskBox)
+                If box IsNot Nothing Then
+                    box.ReadOnly = True
+                    box.BackColor = SystemColors.Window
+                End If
+            Next
+        End Sub
+
+        Protected Overrides Function CreateProperties() As Repository.RepositoryItem
+            Return New Repository.RepositoryItemGridLookUpEdit()
+        End Function
+
+        Public Shadows ReadOnly Property Properties As Repository.RepositoryItemGridLookUpEdit
+            Get
+                Return CType(MyBase.Properties, Repository.RepositoryItemGridLookUpEdit)
+            End Get
+        End Property
+
+        ''' <summary>The ValueMember of the chosen row; the box shows that row's DisplayMember.</summary>
+        Public Overrides Property EditValue As Object
+            Get
+                Return _value
+            End Get
+            Set(ByVal value As Object)
+                _value = value
+                MyBase.EditValue = value
+                Dim row As Object = Repository.LookUpData.FindRow(Properties.DataSource, Properties.ValueMember, value)
+                _showing = True
+                Try
+                    Text = If(row Is Nothing, "", Repository.LookUpData.TextOf(row, Properties.DisplayMember))
+                Finally
+                    _showing = False
+                End Try
+            End Set
+        End Property
+
+        ' Showing the display text is no change of value.
+        Protected Overrides Sub OnEditValueChanged()
+            If Not _showing Then MyBase.OnEditValueChanged()
+        End Sub
+
+        Private Sub OnButtonPressed(ByVal sender As Object, ByVal e As Controls.ButtonPressedEventArgs)
+            ShowPopup()
+        End Sub
+
+        ''' <summary>Raises QueryPopUp, then shows the rows under the editor in PopupView's columns.</summary>
+        Public Sub ShowPopup()
+            Dim q As New CancelEventArgs()
+            RaiseEvent QueryPopUp(Me, q)
+            If q.Cancel Then Exit Sub
+            ClosePopup()
+            Dim p As Repository.RepositoryItemGridLookUpEdit = Properties
+            Dim grid As New DevExpress.XtraGrid.GridControl With {.Dock = DockStyle.Fill, .PickOnly = True}
+            grid.MainView = If(p.PopupView, New DevExpress.XtraGrid.Views.Grid.GridView())
+            grid.DataSource = p.DataSource
+            Dim view As DevExpress.XtraGrid.Views.Grid.GridView = CType(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+            _popup = New Form With {.FormBorderStyle = FormBorderStyle.None, .ShowInTaskbar = False, .StartPosition = FormStartPosition.Manual}
+            _popup.Controls.Add(grid)
+            Dim size As New Size(If(p.PopupFormSize.Width > 0, p.PopupFormSize.Width, Width), If(p.PopupFormSize.Height > 0, p.PopupFormSize.Height, 250))
+            _popup.Bounds = New Rectangle(PointToScreen(New Point(0, Height)), size)
+            AddHandler grid.CellClick, Sub(s As Object, ce As DataGridViewCellEventArgs)
+                                           If ce.RowIndex >= 0 Then Pick(view.GetRow(ce.RowIndex))
+                                       End Sub
+            AddHandler grid.KeyDown, Sub(s As Object, ke As KeyEventArgs)
+                                         If ke.KeyCode = Keys.Enter Then
+                                             Pick(view.GetFocusedRow())
+                                             ke.Handled = True
+                                         ElseIf ke.KeyCode = Keys.Escape Then
+                                             ClosePopup()
+                                             ke.Handled = True
+                                         End If
+                                     End Sub
+            AddHandler _popup.Deactivate, Sub() ClosePopup()
+            _popup.Show(FindForm())
+            Dim current As Object = Repository.LookUpData.FindRow(p.DataSource, p.ValueMember, _value)
+            For i As Integer = 0 To view.RowCount - 1
+                If view.GetRow(i) Is current Then view.FocusedRowHandle = i
+            Next
+            grid.Focus()
+        End Sub
+
+        Public Sub ClosePopup()
+            If _popup Is Nothing Then Exit Sub
+            Dim f As Form = _popup
+            _popup = Nothing
+            f.Close()
+            f.Dispose()
+        End Sub
+
+        Private Sub Pick(ByVal row As Object)
+            If row Is Nothing Then Exit Sub
+            ClosePopup()
+            EditValue = Repository.LookUpData.Member(row, Properties.ValueMember)
+            Focus()
+        End Sub
+
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then ClosePopup()
+            MyBase.Dispose(disposing)
+        End Sub
+    End Class
+
+End Namespace
