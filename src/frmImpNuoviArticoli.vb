@@ -123,7 +123,7 @@ Public Class frmImpNuoviArticoli
 
         Dim sb As New StringBuilder("Report importazione guidata")
         sb.AppendLine()
-        sb.AppendFormat("Articoli importati :{0}", numArtImportati)
+        sb.AppendFormat("Articoli importati :{0}", numArtImportati).AppendLine()
         sb.Append("Codici a barre importati :" & numBarcodeImportati)
         Return sb.ToString
 

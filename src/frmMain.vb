@@ -132,12 +132,13 @@ Public Class frmMain
             Return
         End If
         Using dlg As New OpenFileDialog()
-            dlg.Filter = ResourceStrings.GetString(1331776896)
+            dlg.Filter = ResourceStrings.GetString(1331776896) & "|*.xlsx"
             dlg.FileName = String.Empty
             dlg.Multiselect = False
             If dlg.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 Using frmImport As New ArticleImportForm(dlg.FileName)
-                    frmImport.ShowDialog(Me)
+                    ' Abort means the file could not be loaded; the form is not shown.
+                    If frmImport.DialogResult <> Windows.Forms.DialogResult.Abort Then frmImport.ShowDialog(Me)
                 End Using
             End If
         End Using
