@@ -186,8 +186,12 @@ Namespace DevExpress.XtraEditors
             ShowPopup()
         End Sub
 
-        ''' <summary>Raises QueryPopUp, then shows the rows under the editor in PopupView's columns.</summary>
+        ''' <summary>
+        ''' Takes the focus (so the control left is validated now, not after the pick), raises QueryPopUp,
+        ''' then shows the rows under the editor in PopupView's columns.
+        ''' </summary>
         Public Sub ShowPopup()
+            Focus()
             Dim q As New CancelEventArgs()
             RaiseEvent QueryPopUp(Me, q)
             If q.Cancel Then Exit Sub
