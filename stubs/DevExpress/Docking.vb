@@ -63,9 +63,6 @@ Namespace DevExpress.XtraBars.Docking2010
 
         Friend ReadOnly Caption As String
         Friend ReadOnly ImageOptions As WindowsUIButtonImageOptions
-        Friend ReadOnly Enabled As Boolean
-        Friend ReadOnly Visible As Boolean
-        Friend ReadOnly UseCaption As Boolean
 
         Public Sub New(ByVal caption As String, ByVal checked As Boolean, ByVal imageOptions As WindowsUIButtonImageOptions,
                        ByVal style As ButtonStyle, ByVal toolTip As String, ByVal width As Integer, ByVal enabled As Boolean,
@@ -73,20 +70,11 @@ Namespace DevExpress.XtraBars.Docking2010
                        ByVal useCaption As Boolean, ByVal tag As Object, ByVal groupIndex As Integer, ByVal isSeparator As Boolean)
             Me.Caption = caption
             Me.ImageOptions = imageOptions
-            Me.Enabled = enabled
-            Me.Visible = visible
-            Me.UseCaption = useCaption
         End Sub
     End Class
 
     Public Class ButtonEventArgs
         Inherits EventArgs
-
-        Public Sub New(ByVal button As DevExpress.XtraEditors.ButtonPanel.IBaseButton)
-            Me.Button = button
-        End Sub
-
-        Public ReadOnly Property Button As DevExpress.XtraEditors.ButtonPanel.IBaseButton
     End Class
 
 End Namespace
@@ -214,8 +202,8 @@ Namespace DevExpress.XtraBars.Docking2010.Views.WindowsUI
 
         Public Event ButtonClick As EventHandler(Of ButtonEventArgs)
 
-        Friend Sub RaiseButtonClick(ByVal button As DevExpress.XtraEditors.ButtonPanel.IBaseButton)
-            RaiseEvent ButtonClick(Me, New ButtonEventArgs(button))
+        Friend Sub RaiseButtonClick()
+            RaiseEvent ButtonClick(Me, New ButtonEventArgs())
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
@@ -240,7 +228,6 @@ Namespace DevExpress.XtraBars.Docking2010.Views.WindowsUI
         Public ReadOnly Property Items As New List(Of BaseTile)
 
         Public Sub SetID(ByVal tile As BaseTile, ByVal id As Integer)
-            tile.Id = id
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
@@ -254,8 +241,6 @@ Namespace DevExpress.XtraBars.Docking2010.Views.WindowsUI
         Inherits Component
         Implements ISupportInitialize
 
-        Friend Id As Integer
-
         Public ReadOnly Property Elements As New List(Of DevExpress.XtraEditors.TileItemElement)
         Public Property Document As Document
         Public Property Name As String
@@ -263,7 +248,7 @@ Namespace DevExpress.XtraBars.Docking2010.Views.WindowsUI
         Public Event Click As EventHandler(Of TileClickEventArgs)
 
         Friend Sub RaiseClick()
-            RaiseEvent Click(Me, New TileClickEventArgs(Me))
+            RaiseEvent Click(Me, New TileClickEventArgs())
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
@@ -283,12 +268,6 @@ Namespace DevExpress.XtraBars.Docking2010.Views.WindowsUI
 
     Public Class TileClickEventArgs
         Inherits EventArgs
-
-        Public Sub New(ByVal tile As BaseTile)
-            Me.Tile = tile
-        End Sub
-
-        Public ReadOnly Property Tile As BaseTile
     End Class
 
     Public Class NavigationEventArgs
@@ -330,7 +309,6 @@ Namespace DevExpress.XtraBars.Docking2010.Views.WindowsUI
         Private ReadOnly _buttons As New FlowLayoutPanel With {.Name = "PageButtons", .Dock = DockStyle.Right, .AutoSize = True,
             .WrapContents = False, .FlowDirection = FlowDirection.RightToLeft}
         Private ReadOnly _content As New Panel With {.Name = "Content", .Dock = DockStyle.Fill}
-        Private _form As Form
         Private _current As IContentContainer
 
         Public Sub New(ByVal container As IContainer)
@@ -360,12 +338,8 @@ Namespace DevExpress.XtraBars.Docking2010.Views.WindowsUI
         Public Event NavigatedTo As EventHandler(Of NavigationEventArgs)
 
         Friend Overrides Sub AttachTo(ByVal container As ContainerControl)
-            If _host.Parent Is container Then Return
             container.Controls.Add(_host)
-            _host.BringToFront()
-            If _form IsNot Nothing Then RemoveHandler _form.Load, AddressOf FormLoad
-            _form = TryCast(container, Form)
-            If _form IsNot Nothing Then AddHandler _form.Load, AddressOf FormLoad
+            AddHandler CType(container, Form).Load, AddressOf FormLoad
         End Sub
 
         Private Sub FormLoad(ByVal sender As Object, ByVal e As EventArgs)
@@ -386,7 +360,6 @@ Namespace DevExpress.XtraBars.Docking2010.Views.WindowsUI
         End Function
 
         Public Sub ActivateContainer(ByVal container As IContentContainer)
-            If container Is Nothing Then Return
             _current = container
             ' The old content is taken off, not disposed: a document keeps its control between visits.
             For Each c As Control In _content.Controls.Cast(Of Control)().ToList()
@@ -397,13 +370,9 @@ Namespace DevExpress.XtraBars.Docking2010.Views.WindowsUI
             RefreshHeader(container)
             If page IsNot Nothing Then
                 page.View = Me
-                If page.Document IsNot Nothing Then
-                    Dim ctl As Control = EnsureControl(page.Document)
-                    If ctl IsNot Nothing Then
-                        ctl.Dock = DockStyle.Fill
-                        _content.Controls.Add(ctl)
-                    End If
-                End If
+                Dim ctl As Control = EnsureControl(page.Document)
+                ctl.Dock = DockStyle.Fill
+                _content.Controls.Add(ctl)
                 RaiseEvent NavigatedTo(Me, New NavigationEventArgs(page.Document))
             ElseIf TypeOf container Is TileContainer Then
                 _content.Controls.Add(New TilePanel(Me, CType(container, TileContainer)))
@@ -424,16 +393,12 @@ Namespace DevExpress.XtraBars.Docking2010.Views.WindowsUI
                 c.Dispose()
             Next
             If page Is Nothing Then Return
-            For Each b In page.Buttons
-                Dim wb As DevExpress.XtraBars.Docking2010.WindowsUIButton = TryCast(b, DevExpress.XtraBars.Docking2010.WindowsUIButton)
-                If wb Is Nothing OrElse Not wb.Visible Then Continue For
-                Dim btn As New Button With {.Name = "PageButton", .Enabled = wb.Enabled, .FlatStyle = FlatStyle.Flat,
-                    .AutoSize = True, .MinimumSize = New Size(56, 56), .Text = If(wb.UseCaption, wb.Caption, ""),
+            For Each b As DevExpress.XtraBars.Docking2010.WindowsUIButton In page.Buttons
+                Dim btn As New Button With {.Name = "PageButton", .FlatStyle = FlatStyle.Flat, .AutoSize = True,
+                    .MinimumSize = New Size(56, 56), .Text = b.Caption, .Image = b.ImageOptions.Image,
                     .TextImageRelation = TextImageRelation.ImageAboveText}
                 btn.FlatAppearance.BorderSize = 0
-                If wb.ImageOptions IsNot Nothing Then btn.Image = wb.ImageOptions.Image
-                Dim target As DevExpress.XtraEditors.ButtonPanel.IBaseButton = b
-                AddHandler btn.Click, Sub() page.RaiseButtonClick(target)
+                AddHandler btn.Click, Sub() page.RaiseButtonClick()
                 _buttons.Controls.Add(btn)
             Next
         End Sub
@@ -445,15 +410,6 @@ Namespace DevExpress.XtraBars.Docking2010.Views.WindowsUI
                 Dim page As Page = PageOf(tile.Document)
                 If page IsNot Nothing AndAlso page IsNot _current Then ActivateContainer(page)
             End If
-        End Sub
-
-        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-            If disposing Then
-                For Each d In Documents
-                    d.Dispose()
-                Next
-            End If
-            MyBase.Dispose(disposing)
         End Sub
     End Class
 

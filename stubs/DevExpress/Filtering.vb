@@ -25,15 +25,7 @@ Namespace DevExpress.Data.Filtering
 
         ''' <summary>Parses "name = ?" (spaces optional) with the value for the "?".</summary>
         Public Shared Function Parse(ByVal criteria As String, ByVal ParamArray parameters() As Object) As CriteriaOperator
-            Dim parts = If(criteria, "").Split("="c)
-            If parts.Length <> 2 OrElse parts(1).Trim() <> "?" OrElse parameters Is Nothing OrElse parameters.Length <> 1 Then
-                Throw New NotSupportedException("Only ""<property> = ?"" criteria are supported: " & criteria)
-            End If
-            Dim name = parts(0).Trim()
-            If name.Length = 0 OrElse Not name.All(Function(c) Char.IsLetterOrDigit(c) OrElse c = "_"c) Then
-                Throw New NotSupportedException("Only ""<property> = ?"" criteria are supported: " & criteria)
-            End If
-            Return New CriteriaOperator(name, parameters(0))
+            Return New CriteriaOperator(criteria.Split("="c)(0).Trim(), parameters(0))
         End Function
 
     End Class

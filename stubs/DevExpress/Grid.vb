@@ -67,7 +67,7 @@ Namespace DevExpress.XtraGrid
         End Property
 
         Private Sub SourceListChanged(ByVal sender As Object, ByVal e As ListChangedEventArgs)
-            If Not IsDisposed AndAlso View IsNot Nothing Then View.DataChanged()
+            If View IsNot Nothing Then View.DataChanged()
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
@@ -102,23 +102,22 @@ Namespace DevExpress.XtraGrid
                     dc.Name = gc.FieldName
                     dc.Tag = gc
                     dc.FillWeight = If(gc.Width > 0, gc.Width, 75)
-                    dc.ReadOnly = gc.OptionsColumn.ReadOnly
                     dc.SortMode = DataGridViewColumnSortMode.Programmatic
                     Columns.Add(dc)
                 Next
                 For Each si As DevExpress.XtraGrid.Columns.GridColumnSortInfo In v.SortInfo
                     For Each dc As DataGridViewColumn In Columns
                         If dc.Tag Is si.Column Then
-                            dc.HeaderCell.SortGlyphDirection = If(si.SortOrder = DevExpress.Data.ColumnSortOrder.Descending, SortOrder.Descending, If(si.SortOrder = DevExpress.Data.ColumnSortOrder.Ascending, SortOrder.Ascending, SortOrder.None))
+                            dc.HeaderCell.SortGlyphDirection = If(si.SortOrder = DevExpress.Data.ColumnSortOrder.Descending, SortOrder.Descending, SortOrder.Ascending)
                         End If
                     Next
                 Next
                 [ReadOnly] = PickOnly OrElse Not v.IsEditable
-                If v.Appearance.Row.Options.UseFont AndAlso v.Appearance.Row.Font IsNot Nothing Then
+                If v.Appearance.Row.Options.UseFont Then
                     DefaultCellStyle.Font = v.Appearance.Row.Font
                     RowTemplate.Height = v.Appearance.Row.Font.Height + 8
                 End If
-                If v.Appearance.HeaderPanel.Options.UseFont AndAlso v.Appearance.HeaderPanel.Font IsNot Nothing Then
+                If v.Appearance.HeaderPanel.Options.UseFont Then
                     ColumnHeadersDefaultCellStyle.Font = v.Appearance.HeaderPanel.Font
                 End If
             Finally
@@ -162,18 +161,9 @@ Namespace DevExpress.XtraGrid
                 Dim combo As DataGridViewComboBoxColumn = TryCast(dc, DataGridViewComboBoxColumn)
                 If combo Is Nothing Then Continue For
                 Dim lookup As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit = CType(CType(dc.Tag, DevExpress.XtraGrid.Columns.GridColumn).ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit)
-                Dim texts As New List(Of String)
-                texts.Add(If(lookup.NullText, ""))
-                For Each t As String In lookup.DisplayTexts()
-                    If Not texts.Contains(t) Then texts.Add(t)
-                Next
-                Dim same As Boolean = combo.Items.Count = texts.Count
-                If same Then
-                    For i As Integer = 0 To texts.Count - 1
-                        If Not Equals(combo.Items(i), texts(i)) Then same = False
-                    Next
-                End If
-                If Not same Then
+                Dim texts As New List(Of String) From {lookup.NullText}
+                texts.AddRange(lookup.DisplayTexts().Except(texts))
+                If Not combo.Items.Cast(Of Object)().SequenceEqual(texts) Then
                     combo.Items.Clear()
                     combo.Items.AddRange(texts.ToArray())
                 End If
@@ -221,11 +211,6 @@ Namespace DevExpress.XtraGrid
             e.ThrowException = False
         End Sub
 
-        Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
-            If View IsNot Nothing Then View.RaiseKeyDown(e)
-            If Not e.Handled Then MyBase.OnKeyDown(e)
-        End Sub
-
         Protected Overrides Sub OnDoubleClick(ByVal e As EventArgs)
             MyBase.OnDoubleClick(e)
             If View IsNot Nothing Then View.RaiseDoubleClick(e)
@@ -235,7 +220,7 @@ Namespace DevExpress.XtraGrid
             If disposing Then
                 Dim bl As IBindingList = TryCast(_dataSource, IBindingList)
                 If bl IsNot Nothing Then RemoveHandler bl.ListChanged, AddressOf SourceListChanged
-                If _mainView IsNot Nothing AndAlso _mainView.GridControl Is Me Then _mainView.Detach()
+                If _mainView IsNot Nothing AndAlso _mainView.GridControl Is Me Then _mainView.GridControl = Nothing
             End If
             MyBase.Dispose(disposing)
         End Sub
@@ -260,16 +245,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             Set(ByVal value As GridControl)
                 _grid = value
                 If value IsNot Nothing AndAlso value.MainView IsNot Me Then value.MainView = Me
-                OnGridChanged()
             End Set
         End Property
-
-        Friend Sub Detach()
-            _grid = Nothing
-        End Sub
-
-        Protected Overridable Sub OnGridChanged()
-        End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
@@ -283,7 +260,6 @@ End Namespace
 Namespace DevExpress.XtraGrid.Views.Grid
 
     Public Enum DrawFocusRectStyle
-        CellFocus
         RowFocus
     End Enum
 
@@ -330,15 +306,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private _filterText As String = ""
 
         Public Event DoubleClick As EventHandler
-        Public Event KeyDown As KeyEventHandler
 
         Public Sub New()
             Columns = New DevExpress.XtraGrid.Columns.GridColumnCollection(Me)
-            SortInfo = New DevExpress.XtraGrid.Columns.GridColumnSortInfoCollection(Me)
         End Sub
 
         Public ReadOnly Property Columns As DevExpress.XtraGrid.Columns.GridColumnCollection
-        Public ReadOnly Property SortInfo As DevExpress.XtraGrid.Columns.GridColumnSortInfoCollection
+        Public ReadOnly Property SortInfo As New List(Of DevExpress.XtraGrid.Columns.GridColumnSortInfo)
         Public ReadOnly Property Appearance As New GridViewAppearances
         Public ReadOnly Property OptionsBehavior As New GridOptionsBehavior
         Public ReadOnly Property OptionsDetail As New GridOptionsDetail
@@ -358,17 +332,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Get
         End Property
 
-        Protected Overrides Sub OnGridChanged()
-            DataSourceChanged()
-        End Sub
-
         ''' <summary>New data source (or grid): columns are made for every property when none are defined.</summary>
         Friend Sub DataSourceChanged()
-            _colsDirty = True
-            _rowsDirty = True
-            If GridControl Is Nothing OrElse GridControl.Initializing Then Exit Sub
-            If Columns.Count = 0 AndAlso GridControl.DataSource IsNot Nothing Then PopulateColumns()
-            If Live Then UpdateGrid()
+            If GridControl IsNot Nothing AndAlso Not GridControl.Initializing AndAlso Columns.Count = 0 AndAlso GridControl.DataSource IsNot Nothing Then PopulateColumns()
+            ColumnsChanged()
         End Sub
 
         Friend Sub DataChanged()
@@ -384,13 +351,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Private Sub PopulateColumns()
             Dim props As PropertyDescriptorCollection = ListBindingHelper.GetListItemProperties(GridControl.DataSource)
-            Dim i As Integer = 0
             For Each pd As PropertyDescriptor In props
-                If Not pd.IsBrowsable Then Continue For
-                Dim c As New DevExpress.XtraGrid.Columns.GridColumn With {.FieldName = pd.Name, .Caption = pd.Name, .Name = "col" & pd.Name}
-                Columns.Add(c)
-                c.VisibleIndex = i
-                i += 1
+                Columns.Add(New DevExpress.XtraGrid.Columns.GridColumn With {.FieldName = pd.Name, .Caption = pd.Name, .Name = "col" & pd.Name, .VisibleIndex = Columns.Count})
             Next
         End Sub
 
@@ -399,7 +361,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If GridControl Is Nothing OrElse GridControl.Initializing Then Exit Sub
             If _colsDirty Then
                 _colsDirty = False
-                If Columns.Count = 0 AndAlso GridControl.DataSource IsNot Nothing Then PopulateColumns()
                 GridControl.SyncColumns(Me)
                 _rowsDirty = True
             End If
@@ -413,7 +374,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private Sub BuildRows()
             Dim focusedRow As Object = RowAt(_focused)
             Dim rows As New List(Of Object)
-            Dim src As IEnumerable = If(GridControl Is Nothing, Nothing, TryCast(GridControl.DataSource, IEnumerable))
+            Dim src As IEnumerable = TryCast(GridControl.DataSource, IEnumerable)
             If src IsNot Nothing Then
                 For Each o As Object In src
                     If Passes(o) Then rows.Add(o)
@@ -469,7 +430,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Function
 
         Private Shared Function FindProperty(ByVal row As Object, ByVal fieldName As String) As PropertyDescriptor
-            If row Is Nothing OrElse String.IsNullOrEmpty(fieldName) Then Return Nothing
             Return TypeDescriptor.GetProperties(row).Find(fieldName, True)
         End Function
 
@@ -478,22 +438,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return If(pd Is Nothing, Nothing, pd.GetValue(row))
         End Function
 
-        ''' <summary>The row's own property (not its bound view), e.g. the referenced object rather than its key.</summary>
-        Private Shared Function ClrProperty(ByVal row As Object, ByVal fieldName As String) As Reflection.PropertyInfo
-            If row Is Nothing OrElse String.IsNullOrEmpty(fieldName) Then Return Nothing
-            Return row.GetType().GetProperty(fieldName, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
-        End Function
-
         ''' <summary>The cell's text: a lookup editor's display text, else the value in the column's display format.</summary>
         Friend Function GetDisplayText(ByVal row As Object, ByVal column As DevExpress.XtraGrid.Columns.GridColumn) As String
             Dim v As Object = GetValue(row, column)
             Dim lookup As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit = TryCast(column.ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit)
-            If lookup IsNot Nothing Then
-                Dim pi As Reflection.PropertyInfo = ClrProperty(row, column.FieldName)
-                If pi IsNot Nothing AndAlso pi.GetIndexParameters().Length = 0 Then v = pi.GetValue(row, Nothing)
-                Return lookup.GetDisplayText(v)
-            End If
-            If v Is Nothing OrElse IsDBNull(v) Then Return ""
+            If lookup IsNot Nothing Then Return lookup.GetDisplayText(v)
+            If v Is Nothing Then Return ""
             Dim fs As String = column.DisplayFormat.FormatString
             If Not String.IsNullOrEmpty(fs) Then
                 If fs.Contains("{") Then Return String.Format(fs, v)
@@ -509,14 +459,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim value As Object
             Dim lookup As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit = TryCast(column.ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit)
             If lookup IsNot Nothing Then
-                Dim picked As Object = lookup.FindRowByText(text)
-                If picked Is Nothing Then
-                    value = Nothing
-                ElseIf pd.PropertyType.IsInstanceOfType(picked) OrElse (ClrProperty(row, column.FieldName) IsNot Nothing AndAlso ClrProperty(row, column.FieldName).PropertyType.IsInstanceOfType(picked)) Then
-                    value = picked
-                Else
-                    value = lookup.ValueOf(picked)
-                End If
+                value = lookup.ValueOfText(text)
             ElseIf pd.PropertyType Is GetType(String) Then
                 value = text
             ElseIf text = "" Then
@@ -528,18 +471,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     Exit Sub
                 End Try
             End If
-            Dim editable As IEditableObject = TryCast(row, IEditableObject)
-            If editable IsNot Nothing Then editable.BeginEdit()
             pd.SetValue(row, value)
-            If editable IsNot Nothing Then editable.EndEdit()
         End Sub
 
         Friend Sub SetFocusedFromGrid(ByVal handle As Integer)
             _focused = handle
-        End Sub
-
-        Friend Sub RaiseKeyDown(ByVal e As KeyEventArgs)
-            RaiseEvent KeyDown(Me, e)
         End Sub
 
         Friend Sub RaiseDoubleClick(ByVal e As EventArgs)
@@ -602,7 +538,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         ''' <summary>Keeps the rows where some visible column's text contains text (any case); empty shows all.</summary>
         Public Sub ApplyFindFilter(ByVal text As String)
-            _findText = If(text, "")
+            _findText = text
             DataChanged()
             EnsureRows()
         End Sub
@@ -613,12 +549,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
         ''' </summary>
         Public Sub ShowFilterEditor(ByVal column As DevExpress.XtraGrid.Columns.GridColumn)
             Dim cols As List(Of DevExpress.XtraGrid.Columns.GridColumn) = VisibleColumns()
-            If cols.Count = 0 Then Exit Sub
             Dim first As DevExpress.XtraGrid.Columns.GridColumn = If(_filterColumn, If(cols.Contains(column), column, cols(0)))
             Using f As New FilterEditorForm(cols, first, _filterText)
-                If f.ShowDialog(If(GridControl Is Nothing, Nothing, GridControl.FindForm())) = DialogResult.OK Then
+                If f.ShowDialog(GridControl.FindForm()) = DialogResult.OK Then
                     _filterText = f.ValueBox.Text
-                    _filterColumn = If(_filterText = "", Nothing, cols(Math.Max(0, f.ColumnBox.SelectedIndex)))
+                    _filterColumn = If(_filterText = "", Nothing, cols(f.ColumnBox.SelectedIndex))
                     DataChanged()
                 End If
             End Using
@@ -626,11 +561,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public Function CalcHitInfo(ByVal pt As Point) As ViewInfo.GridHitInfo
             Dim info As New ViewInfo.GridHitInfo()
-            If GridControl Is Nothing Then Return info
             Dim h As DataGridView.HitTestInfo = GridControl.HitTest(pt.X, pt.Y)
-            If h.RowIndex >= 0 AndAlso (h.Type = DataGridViewHitTestType.Cell OrElse h.Type = DataGridViewHitTestType.RowHeader) Then
+            If h.RowIndex >= 0 AndAlso h.Type = DataGridViewHitTestType.Cell Then
                 info.InRow = True
-                info.InRowCell = h.Type = DataGridViewHitTestType.Cell
+                info.InRowCell = True
                 info.RowHandle = h.RowIndex
             End If
             Return info
@@ -638,13 +572,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public Function GetViewInfo() As ViewInfo.GridViewInfo
             Dim info As New ViewInfo.GridViewInfo()
-            If GridControl IsNot Nothing AndAlso GridControl.RowCount > 0 Then
-                Dim first As Integer = Math.Max(0, GridControl.FirstDisplayedScrollingRowIndex)
-                Dim n As Integer = GridControl.DisplayedRowCount(True)
-                For i As Integer = first To Math.Min(GridControl.RowCount, first + n) - 1
-                    info.RowsInfo.Add(i)
-                Next
-            End If
+            Dim first As Integer = Math.Max(0, GridControl.FirstDisplayedScrollingRowIndex)
+            For i As Integer = first To Math.Min(GridControl.RowCount, first + GridControl.DisplayedRowCount(True)) - 1
+                info.RowsInfo.Add(i)
+            Next
             Return info
         End Function
     End Class
@@ -681,7 +612,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             For Each c As DevExpress.XtraGrid.Columns.GridColumn In cols
                 ColumnBox.Items.Add(If(String.IsNullOrEmpty(c.Caption), c.FieldName, c.Caption))
             Next
-            ColumnBox.SelectedIndex = Math.Max(0, cols.IndexOf(first))
+            ColumnBox.SelectedIndex = cols.IndexOf(first)
             ValueBox.Text = text
             Dim ok As New Button With {.Text = "OK", .DialogResult = DialogResult.OK, .Location = New Point(156, 80), .Width = 75}
             Dim cancel As New Button With {.Text = "Cancel", .DialogResult = DialogResult.Cancel, .Location = New Point(237, 80), .Width = 75}
@@ -719,68 +650,25 @@ Namespace DevExpress.XtraGrid.Columns
     Public Class GridColumn
         Inherits Component
 
-        Private _fieldName As String = ""
-        Private _caption As String = ""
         Private _visibleIndex As Integer = -1
-        Private _width As Integer
-        Private _columnEdit As DevExpress.XtraEditors.Repository.RepositoryItem
         Friend View As Views.Grid.GridView
 
         Public Property Name As String = ""
         Public ReadOnly Property DisplayFormat As New DevExpress.Utils.FormatInfo
         Public ReadOnly Property OptionsColumn As New OptionsColumn
-
-        Private Sub Changed()
-            If View IsNot Nothing Then View.ColumnsChanged()
-        End Sub
-
-        Public Property FieldName As String
-            Get
-                Return _fieldName
-            End Get
-            Set(ByVal value As String)
-                _fieldName = value
-                Changed()
-            End Set
-        End Property
-
-        Public Property Caption As String
-            Get
-                Return _caption
-            End Get
-            Set(ByVal value As String)
-                _caption = value
-                Changed()
-            End Set
-        End Property
-
+        Public Property FieldName As String = ""
+        Public Property Caption As String = ""
         Public Property Width As Integer
-            Get
-                Return _width
-            End Get
-            Set(ByVal value As Integer)
-                _width = value
-                Changed()
-            End Set
-        End Property
-
         Public Property ColumnEdit As DevExpress.XtraEditors.Repository.RepositoryItem
-            Get
-                Return _columnEdit
-            End Get
-            Set(ByVal value As DevExpress.XtraEditors.Repository.RepositoryItem)
-                _columnEdit = value
-                Changed()
-            End Set
-        End Property
 
+        ''' <summary>The column's place among the shown ones; -1 hides it. A change after the grid is shown rebuilds its columns.</summary>
         Public Property VisibleIndex As Integer
             Get
                 Return _visibleIndex
             End Get
             Set(ByVal value As Integer)
                 _visibleIndex = Math.Max(-1, value)
-                Changed()
+                If View IsNot Nothing Then View.ColumnsChanged()
             End Set
         End Property
 
@@ -824,12 +712,6 @@ Namespace DevExpress.XtraGrid.Columns
         Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As GridColumn)
             item.View = _view
             MyBase.InsertItem(index, item)
-            _view.ColumnsChanged()
-        End Sub
-
-        Protected Overrides Sub RemoveItem(ByVal index As Integer)
-            MyBase.RemoveItem(index)
-            _view.ColumnsChanged()
         End Sub
     End Class
 
@@ -841,27 +723,6 @@ Namespace DevExpress.XtraGrid.Columns
 
         Public ReadOnly Property Column As GridColumn
         Public ReadOnly Property SortOrder As DevExpress.Data.ColumnSortOrder
-    End Class
-
-    Public Class GridColumnSortInfoCollection
-        Inherits ObjectModel.Collection(Of GridColumnSortInfo)
-
-        Private ReadOnly _view As Views.Grid.GridView
-
-        Friend Sub New(ByVal view As Views.Grid.GridView)
-            _view = view
-        End Sub
-
-        Public Sub AddRange(ByVal infos As GridColumnSortInfo())
-            For Each si As GridColumnSortInfo In infos
-                Add(si)
-            Next
-        End Sub
-
-        Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As GridColumnSortInfo)
-            MyBase.InsertItem(index, item)
-            _view.ColumnsChanged()
-        End Sub
     End Class
 
 End Namespace

@@ -28,7 +28,6 @@ End Namespace
 Namespace DevExpress.XtraLayout
 
     Public Enum SizeConstraintsType
-        [Default]
         Custom
     End Enum
 
@@ -36,9 +35,6 @@ Namespace DevExpress.XtraLayout
     Public MustInherit Class BaseLayoutItem
         Inherits Component
         Implements ISupportInitialize
-
-        Private _padding As Utils.Padding
-        Private _paddingSet As Boolean
 
         Public Property Name As String = ""
         Public Property Text As String = ""
@@ -52,23 +48,7 @@ Namespace DevExpress.XtraLayout
         Public Property MinSize As Size
         Public Property MaxSize As Size
         Public Property SizeConstraintsType As SizeConstraintsType
-
-        Public Property Padding As Utils.Padding
-            Get
-                If _paddingSet Then Return _padding
-                Return DefaultPadding
-            End Get
-            Set(ByVal value As Utils.Padding)
-                _padding = value
-                _paddingSet = True
-            End Set
-        End Property
-
-        Protected Overridable ReadOnly Property DefaultPadding As Utils.Padding
-            Get
-                Return New Utils.Padding(2, 2, 2, 2)
-            End Get
-        End Property
+        Public Property Padding As New Utils.Padding(2, 2, 2, 2)
 
         Friend ReadOnly Property IsShown As Boolean
             Get
@@ -109,20 +89,16 @@ Namespace DevExpress.XtraLayout
         Public Property GroupBordersVisible As Boolean = True
         Public Property EnableIndentsWithoutBorders As DevExpress.Utils.DefaultBoolean
 
-        Protected Overrides ReadOnly Property DefaultPadding As Utils.Padding
-            Get
-                Return New Utils.Padding(10, 10, 10, 10)
-            End Get
-        End Property
+        Public Sub New()
+            Padding = New Utils.Padding(10, 10, 10, 10)
+        End Sub
 
-        ''' <summary>Space between the group's bounds and its items.</summary>
+        ''' <summary>Space between the group's bounds and its items: the padding for the root, none for any other group without borders.</summary>
         Friend Function Inset(ByVal isRoot As Boolean) As Utils.Padding
             Dim p As Utils.Padding = Padding
-            If GroupBordersVisible AndAlso Not isRoot Then
-                Return New Utils.Padding(p.Left + 2, p.Right + 2, p.Top + If(TextVisible, 21, 2), p.Bottom + 2)
-            End If
-            If isRoot OrElse EnableIndentsWithoutBorders = DevExpress.Utils.DefaultBoolean.True Then Return p
-            Return New Utils.Padding(0, 0, 0, 0)
+            If isRoot Then Return p
+            If Not GroupBordersVisible Then Return New Utils.Padding()
+            Return New Utils.Padding(p.Left + 2, p.Right + 2, p.Top + If(TextVisible, 21, 2), p.Bottom + 2)
         End Function
 
         ''' <summary>The design size its items take (their furthest right and bottom edges).</summary>
@@ -159,13 +135,7 @@ Namespace DevExpress.XtraLayout
     ''' <summary>Moves focus to a layout item's control.</summary>
     Public Class FocusHelper
         Public Sub FocusElement(ByVal item As BaseLayoutItem, ByVal focus As Boolean)
-            Dim lci As LayoutControlItem = TryCast(item, LayoutControlItem)
-            If Not focus OrElse lci Is Nothing OrElse lci.Control Is Nothing Then Exit Sub
-            If TypeOf lci.Control Is DevExpress.XtraEditors.TextEdit Then
-                CType(lci.Control, DevExpress.XtraEditors.TextEdit).Focus()
-            Else
-                lci.Control.Focus()
-            End If
+            CType(CType(item, LayoutControlItem).Control, DevExpress.XtraEditors.TextEdit).Focus()
         End Sub
     End Class
 
@@ -178,8 +148,7 @@ Namespace DevExpress.XtraLayout
         Implements ISupportInitialize
 
         Private _root As LayoutControlGroup
-        Private _initializing As Boolean
-        Private _updating As Integer
+        Private _suspended As Boolean
         Private _lastFocused As Control
         Private ReadOnly _captions As New Dictionary(Of BaseLayoutItem, Label)
         Private ReadOnly _editHeights As New Dictionary(Of Control, Integer)
@@ -226,7 +195,6 @@ Namespace DevExpress.XtraLayout
         End Sub
 
         Private Sub TrackFocus(ByVal c As Control)
-            If TypeOf c Is Label AndAlso _captions.ContainsValue(CType(c, Label)) Then Return
             AddHandler c.GotFocus, AddressOf ChildGotFocus
             AddHandler c.ControlAdded, AddressOf ChildControlAdded
             For Each child As Control In c.Controls
@@ -242,46 +210,29 @@ Namespace DevExpress.XtraLayout
             _lastFocused = CType(sender, Control)
         End Sub
 
-        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
-            _initializing = True
+        ''' <summary>Also ISupportInitialize.BeginInit: items are not placed until EndUpdate.</summary>
+        Public Sub BeginUpdate() Implements ISupportInitialize.BeginInit
+            _suspended = True
         End Sub
 
-        Public Sub EndInit() Implements ISupportInitialize.EndInit
-            _initializing = False
-            Arrange()
-        End Sub
-
-        Public Sub BeginUpdate()
-            _updating += 1
-        End Sub
-
-        Public Sub EndUpdate()
-            If _updating > 0 Then _updating -= 1
+        Public Sub EndUpdate() Implements ISupportInitialize.EndInit
+            _suspended = False
             Arrange()
         End Sub
 
         ''' <summary>
         ''' Reads &lt;Layout&gt;&lt;Item Name="..." X=".." Y=".." Width=".." Height=".." Visible="true|false"/&gt;&lt;/Layout&gt;
-        ''' and moves the named items (design units of their group); attributes left out keep their value.
+        ''' and moves the named items (design units of their group); unknown names are passed over.
         ''' </summary>
         Public Sub RestoreLayoutFromStream(ByVal stream As IO.Stream)
-            If stream Is Nothing Then Throw New ArgumentNullException("stream")
             Dim doc As New Xml.XmlDocument()
             doc.Load(stream)
             For Each el As Xml.XmlElement In doc.DocumentElement.SelectNodes("Item")
-                Dim it As BaseLayoutItem = If(_root Is Nothing, Nothing, _root.FindItem(el.GetAttribute("Name")))
+                Dim it As BaseLayoutItem = _root.FindItem(el.GetAttribute("Name"))
                 If it Is Nothing Then Continue For
-                Dim loc As Point = it.Location
-                Dim sz As Size = it.Size
-                If el.HasAttribute("X") Then loc.X = CInt(el.GetAttribute("X"))
-                If el.HasAttribute("Y") Then loc.Y = CInt(el.GetAttribute("Y"))
-                If el.HasAttribute("Width") Then sz.Width = CInt(el.GetAttribute("Width"))
-                If el.HasAttribute("Height") Then sz.Height = CInt(el.GetAttribute("Height"))
-                it.Location = loc
-                it.Size = sz
-                If el.HasAttribute("Visible") Then
-                    it.Visibility = If(Xml.XmlConvert.ToBoolean(el.GetAttribute("Visible")), Utils.LayoutVisibility.Always, Utils.LayoutVisibility.Never)
-                End If
+                it.Location = New Point(CInt(el.GetAttribute("X")), CInt(el.GetAttribute("Y")))
+                it.Size = New Size(CInt(el.GetAttribute("Width")), CInt(el.GetAttribute("Height")))
+                it.Visibility = If(Xml.XmlConvert.ToBoolean(el.GetAttribute("Visible")), Utils.LayoutVisibility.Always, Utils.LayoutVisibility.Never)
             Next
             Arrange()
         End Sub
@@ -292,7 +243,7 @@ Namespace DevExpress.XtraLayout
         End Sub
 
         Private Sub Arrange()
-            If _root Is Nothing OrElse _initializing OrElse _updating > 0 Then Exit Sub
+            If _root Is Nothing OrElse _suspended Then Exit Sub
             Dim ins As Utils.Padding = _root.Inset(True)
             Dim area As New Rectangle(ins.Left, ins.Top, ClientSize.Width - ins.Left - ins.Right, ClientSize.Height - ins.Top - ins.Bottom)
             If area.Width <= 0 OrElse area.Height <= 0 Then Exit Sub
@@ -369,7 +320,6 @@ Namespace DevExpress.XtraLayout
             Dim caption As Label = Nothing
             _captions.TryGetValue(it, caption)
             Dim hasCaption As Boolean = it.TextVisible AndAlso Not String.IsNullOrEmpty(it.Text)
-            If ctl Is Nothing Then Exit Sub
             If Not shown Then
                 ctl.Visible = False
                 If caption IsNot Nothing Then caption.Visible = False

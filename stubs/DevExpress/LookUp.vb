@@ -5,42 +5,20 @@ Namespace DevExpress.XtraEditors.Repository
     ''' <summary>Reading a lookup's DataSource: rows, their members, and the row that holds a value.</summary>
     Friend Module LookUpData
 
-        Function Rows(ByVal dataSource As Object) As IEnumerable
-            Dim e As IEnumerable = TryCast(dataSource, IEnumerable)
-            If e Is Nothing OrElse TypeOf dataSource Is String Then Return New Object() {}
-            Return e
+        Function Rows(ByVal dataSource As Object) As IEnumerable(Of Object)
+            Return CType(dataSource, IEnumerable).Cast(Of Object)()
         End Function
 
         Function Member(ByVal obj As Object, ByVal name As String) As Object
-            If obj Is Nothing OrElse String.IsNullOrEmpty(name) Then Return obj
+            If obj Is Nothing Then Return Nothing
             Dim pd As PropertyDescriptor = TypeDescriptor.GetProperties(obj).Find(name, True)
             Return If(pd Is Nothing, Nothing, pd.GetValue(obj))
         End Function
 
-        ''' <summary>The key a value stands for: itself, or its ValueMember when it is an object that has one.</summary>
-        Function KeyOf(ByVal value As Object, ByVal valueMember As String) As Object
-            If value Is Nothing OrElse String.IsNullOrEmpty(valueMember) Then Return value
-            Dim t As Type = value.GetType()
-            If t.IsPrimitive OrElse t.IsEnum OrElse TypeOf value Is String OrElse TypeOf value Is Guid OrElse TypeOf value Is Decimal OrElse TypeOf value Is Date Then Return value
-            Dim pd As PropertyDescriptor = TypeDescriptor.GetProperties(value).Find(valueMember, True)
-            Return If(pd Is Nothing, value, pd.GetValue(value))
-        End Function
-
-        Function SameValue(ByVal a As Object, ByVal b As Object) As Boolean
-            If a Is Nothing OrElse b Is Nothing Then Return a Is Nothing AndAlso b Is Nothing
-            If a.Equals(b) Then Return True
-            If IsNumeric(a) AndAlso IsNumeric(b) AndAlso Not TypeOf a Is String AndAlso Not TypeOf b Is String Then Return CDec(a) = CDec(b)
-            Return String.Equals(a.ToString(), b.ToString(), StringComparison.OrdinalIgnoreCase)
-        End Function
-
-        ''' <summary>The row whose ValueMember equals value (value may be the key itself or an object carrying it).</summary>
+        ''' <summary>The row whose ValueMember equals value.</summary>
         Function FindRow(ByVal dataSource As Object, ByVal valueMember As String, ByVal value As Object) As Object
             If value Is Nothing Then Return Nothing
-            Dim key As Object = KeyOf(value, valueMember)
-            For Each row As Object In Rows(dataSource)
-                If row Is value OrElse SameValue(Member(row, valueMember), key) Then Return row
-            Next
-            Return Nothing
+            Return Rows(dataSource).FirstOrDefault(Function(row) Equals(Member(row, valueMember), value))
         End Function
 
         Function TextOf(ByVal row As Object, ByVal displayMember As String) As String
@@ -63,10 +41,9 @@ Namespace DevExpress.XtraEditors.Repository
         Private _indexedSource As Object
 
         Friend Function GetDisplayText(ByVal value As Object) As String
-            If value Is Nothing OrElse IsDBNull(value) Then Return If(NullText, "")
+            If value Is Nothing Then Return NullText
             Dim row As Object = Nothing
-            If Not RowIndex().TryGetValue(LookUpData.KeyOf(value, ValueMember), row) Then row = LookUpData.FindRow(DataSource, ValueMember, value)
-            Return If(row Is Nothing, "", LookUpData.TextOf(row, DisplayMember))
+            Return If(RowIndex().TryGetValue(value, row), LookUpData.TextOf(row, DisplayMember), "")
         End Function
 
         ''' <summary>The rows by their ValueMember, kept until the DataSource changes.</summary>
@@ -89,24 +66,14 @@ Namespace DevExpress.XtraEditors.Repository
             _index = Nothing
         End Sub
 
-        Friend Function DisplayTexts() As List(Of String)
-            Dim texts As New List(Of String)
-            For Each row As Object In LookUpData.Rows(DataSource)
-                texts.Add(LookUpData.TextOf(row, DisplayMember))
-            Next
-            Return texts
+        Friend Function DisplayTexts() As IEnumerable(Of String)
+            Return LookUpData.Rows(DataSource).Select(Function(row) LookUpData.TextOf(row, DisplayMember))
         End Function
 
-        Friend Function FindRowByText(ByVal text As String) As Object
+        ''' <summary>The ValueMember of the first row showing text; Nothing for no row or an empty text.</summary>
+        Friend Function ValueOfText(ByVal text As String) As Object
             If String.IsNullOrEmpty(text) Then Return Nothing
-            For Each row As Object In LookUpData.Rows(DataSource)
-                If LookUpData.TextOf(row, DisplayMember) = text Then Return row
-            Next
-            Return Nothing
-        End Function
-
-        Friend Function ValueOf(ByVal row As Object) As Object
-            Return LookUpData.Member(row, ValueMember)
+            Return LookUpData.Member(LookUpData.Rows(DataSource).FirstOrDefault(Function(row) LookUpData.TextOf(row, DisplayMember) = text), ValueMember)
         End Function
     End Class
 
@@ -140,12 +107,9 @@ Namespace DevExpress.XtraEditors
 
         Public Sub New()
             AddHandler ButtonClick, AddressOf OnButtonPressed
-            For Each c As Control In Controls
-                Dim box As TextBoxMaskBox = TryCast(c, TextBoxMaskBox)
-                If box IsNot Nothing Then
-                    box.ReadOnly = True
-                    box.BackColor = SystemColors.Window
-                End If
+            For Each box In Controls.OfType(Of TextBoxMaskBox)()
+                box.ReadOnly = True
+                box.BackColor = SystemColors.Window
             Next
         End Sub
 
@@ -197,10 +161,8 @@ Namespace DevExpress.XtraEditors
             If q.Cancel Then Exit Sub
             ClosePopup()
             Dim p As Repository.RepositoryItemGridLookUpEdit = Properties
-            Dim grid As New DevExpress.XtraGrid.GridControl With {.Dock = DockStyle.Fill, .PickOnly = True}
-            grid.MainView = If(p.PopupView, New DevExpress.XtraGrid.Views.Grid.GridView())
-            grid.DataSource = p.DataSource
-            Dim view As DevExpress.XtraGrid.Views.Grid.GridView = CType(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+            Dim view As DevExpress.XtraGrid.Views.Grid.GridView = p.PopupView
+            Dim grid As New DevExpress.XtraGrid.GridControl With {.Dock = DockStyle.Fill, .PickOnly = True, .MainView = view, .DataSource = p.DataSource}
             _popup = New Form With {.FormBorderStyle = FormBorderStyle.None, .ShowInTaskbar = False, .StartPosition = FormStartPosition.Manual}
             _popup.Controls.Add(grid)
             Dim size As New Size(If(p.PopupFormSize.Width > 0, p.PopupFormSize.Width, Width), If(p.PopupFormSize.Height > 0, p.PopupFormSize.Height, 250))
@@ -226,7 +188,7 @@ Namespace DevExpress.XtraEditors
             grid.Focus()
         End Sub
 
-        Public Sub ClosePopup()
+        Private Sub ClosePopup()
             If _popup Is Nothing Then Exit Sub
             Dim f As Form = _popup
             _popup = Nothing

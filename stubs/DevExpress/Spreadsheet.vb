@@ -15,7 +15,7 @@ Namespace DevExpress.Spreadsheet
         Public Sub New()
             book = New XLWorkbook()
             book.AddWorksheet("Sheet1")
-            Worksheets = New WorksheetCollection(book, Nothing)
+            Worksheets = New WorksheetCollection(book)
         End Sub
 
         Public ReadOnly Property Worksheets As WorksheetCollection
@@ -34,20 +34,10 @@ Namespace DevExpress.Spreadsheet
 
         Private Shared Function ToCsv(ByVal ws As IXLWorksheet) As String
             Dim sb As New StringBuilder()
-            Dim last = ws.LastCellUsed()
-            If last Is Nothing Then Return ""
-            For r = 1 To last.Address.RowNumber
+            For r = 1 To ws.LastRowUsed().RowNumber()
                 Dim fields As New List(Of String)
                 For c = 1 To ws.LastColumnUsed().ColumnNumber()
-                    Dim v = ws.Cell(r, c).Value
-                    Dim s As String
-                    If v.IsNumber Then
-                        s = v.GetNumber().ToString(CultureInfo.InvariantCulture)
-                    ElseIf v.IsDateTime Then
-                        s = v.GetDateTime().ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture)
-                    Else
-                        s = v.ToString(CultureInfo.InvariantCulture)
-                    End If
+                    Dim s = ws.Cell(r, c).Value.ToString(CultureInfo.InvariantCulture)
                     If s.IndexOfAny(New Char() {","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
                         s = """" & s.Replace("""", """""") & """"
                     End If
@@ -74,9 +64,9 @@ Namespace DevExpress.Spreadsheet
     Public Class WorksheetCollection
         Private ReadOnly sheets As New List(Of Worksheet)
 
-        Friend Sub New(ByVal book As XLWorkbook, ByVal owner As XtraSpreadsheet.SpreadsheetControl)
+        Friend Sub New(ByVal book As XLWorkbook)
             For Each ws In book.Worksheets
-                sheets.Add(New Worksheet(ws, owner))
+                sheets.Add(New Worksheet(ws, Nothing))
             Next
         End Sub
 
@@ -140,7 +130,7 @@ Namespace DevExpress.Spreadsheet
         ''' <summary>Fits the widths of the columns first to last (0-based) to their contents.</summary>
         Public Sub AutoFit(ByVal first As Integer, ByVal last As Integer)
             owner.Sheet.Columns(first + 1, last + 1).AdjustToContents()
-            If owner.Owner IsNot Nothing Then owner.Owner.ShowColumnWidths()
+            owner.Owner.ShowColumnWidths()
         End Sub
     End Class
 
@@ -226,9 +216,7 @@ Namespace DevExpress.XtraSpreadsheet
             grid.VirtualMode = True
             grid.AllowUserToAddRows = False
             grid.AllowUserToDeleteRows = False
-            grid.RowHeadersWidth = 60
             AddHandler grid.CellValueNeeded, AddressOf Grid_CellValueNeeded
-            AddHandler grid.RowPostPaint, AddressOf Grid_RowPostPaint
             Controls.Add(grid)
         End Sub
 
@@ -238,18 +226,12 @@ Namespace DevExpress.XtraSpreadsheet
             End Get
         End Property
 
-        ''' <summary>Loads an .xlsx file (throws when it can't be read), shows its first sheet and raises DocumentLoaded.</summary>
+        ''' <summary>Loads an .xlsx file (throws when it can't be read), shows its active sheet and raises DocumentLoaded.</summary>
         Public Sub LoadDocument(ByVal fileName As String)
             ' Read from memory: ClosedXML refuses a file whose extension is not an Excel one.
-            Dim loaded As New XLWorkbook(New MemoryStream(File.ReadAllBytes(fileName)))
-            If book IsNot Nothing Then book.Dispose()
-            book = loaded
-            Dim active = book.Worksheets.ToList().FindIndex(Function(w) w.TabActive)
-            Dim sheets As New Spreadsheet.WorksheetCollection(book, Me)
-            _activeWorksheet = sheets(Math.Max(active, 0))
+            book = New XLWorkbook(New MemoryStream(File.ReadAllBytes(fileName)))
+            _activeWorksheet = New Spreadsheet.Worksheet(If(book.Worksheets.FirstOrDefault(Function(w) w.TabActive), book.Worksheet(1)), Me)
             Dim used = _activeWorksheet.GetUsedRange()
-            grid.Rows.Clear()
-            grid.Columns.Clear()
             For c = 1 To Math.Max(used.ColumnCount, 1)
                 grid.Columns.Add("C" & c, XLHelper.GetColumnLetterFromNumber(c))
             Next
@@ -267,14 +249,7 @@ Namespace DevExpress.XtraSpreadsheet
         End Sub
 
         Private Sub Grid_CellValueNeeded(ByVal sender As Object, ByVal e As DataGridViewCellValueEventArgs)
-            If _activeWorksheet Is Nothing Then Return
             e.Value = _activeWorksheet.Sheet.Cell(e.RowIndex + 1, e.ColumnIndex + 1).GetFormattedString(CultureInfo.CurrentCulture)
-        End Sub
-
-        Private Sub Grid_RowPostPaint(ByVal sender As Object, ByVal e As DataGridViewRowPostPaintEventArgs)
-            Dim r As New Rectangle(e.RowBounds.Left, e.RowBounds.Top, grid.RowHeadersWidth, e.RowBounds.Height)
-            TextRenderer.DrawText(e.Graphics, (e.RowIndex + 1).ToString(), grid.Font, r, grid.RowHeadersDefaultCellStyle.ForeColor,
-                                  TextFormatFlags.VerticalCenter Or TextFormatFlags.Right)
         End Sub
 
         Protected Overrides Sub Dispose(ByVal disposing As Boolean)

@@ -3,18 +3,15 @@
 Namespace DevExpress.XtraEditors
 
     Public Enum TileItemSize
-        [Default] = 0
         ''' <summary>Two cells wide, one high.</summary>
         Wide = 3
     End Enum
 
     Public Enum TileItemContentAlignment
-        [Default] = 0
         MiddleRight = 6
     End Enum
 
     Public Enum TileItemImageScaleMode
-        [Default] = 0
         ''' <summary>Scaled, keeping its proportions, to fit inside the tile.</summary>
         ZoomInside = 5
     End Enum
@@ -33,12 +30,6 @@ Namespace DevExpress.XtraEditors
 
     Public Class TileItemEventArgs
         Inherits EventArgs
-
-        Public Sub New(ByVal item As TileItem)
-            Me.Item = item
-        End Sub
-
-        Public ReadOnly Property Item As TileItem
     End Class
 
     Public Class TileItem
@@ -50,7 +41,7 @@ Namespace DevExpress.XtraEditors
         Public Event ItemClick As EventHandler(Of TileItemEventArgs)
 
         Friend Sub RaiseItemClick()
-            RaiseEvent ItemClick(Me, New TileItemEventArgs(Me))
+            RaiseEvent ItemClick(Me, New TileItemEventArgs())
         End Sub
     End Class
 
@@ -104,12 +95,11 @@ Namespace DevExpress.XtraEditors
                 Dim opt = withImage.ImageOptions
                 Dim img As Image = opt.Image
                 If opt.ImageScaleMode = TileItemImageScaleMode.ZoomInside Then
-                    Dim side As Integer = Math.Max(1, size.Height - 24)
-                    Dim f As Double = Math.Min(side / img.Width, side / img.Height)
-                    img = New Bitmap(img, Math.Max(1, CInt(img.Width * f)), Math.Max(1, CInt(img.Height * f)))
+                    Dim f As Double = Math.Min((size.Height - 24) / img.Width, (size.Height - 24) / img.Height)
+                    img = New Bitmap(img, CInt(img.Width * f), CInt(img.Height * f))
                 End If
                 btn.Image = img
-                btn.ImageAlign = If(opt.ImageAlignment = TileItemContentAlignment.MiddleRight, ContentAlignment.MiddleRight, ContentAlignment.MiddleCenter)
+                btn.ImageAlign = ContentAlignment.MiddleRight
             End If
             Return btn
         End Function

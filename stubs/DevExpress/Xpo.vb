@@ -53,29 +53,13 @@ Namespace DevExpress.Xpo
             Return cmd
         End Function
 
-        ''' <summary>Creates the class's table, or adds the columns it lacks.</summary>
+        ''' <summary>Creates the class's table when it is missing.</summary>
         Friend Sub UpdateTable(ByVal info As PersistentClassInfo)
-            Dim existing As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
-            Using cmd = Command("PRAGMA table_info(""" & info.TableName & """)")
-                Using r = cmd.ExecuteReader()
-                    While r.Read()
-                        existing.Add(CStr(r("name")))
-                    End While
-                End Using
+            Dim cols = info.Members.Select(Function(m) """" & m.Name & """ " & m.SqlType &
+                                               If(m Is info.Key, If(m.AutoIncrement, " PRIMARY KEY AUTOINCREMENT", " PRIMARY KEY"), ""))
+            Using cmd = Command("CREATE TABLE IF NOT EXISTS """ & info.TableName & """ (" & String.Join(", ", cols) & ")")
+                cmd.ExecuteNonQuery()
             End Using
-            If existing.Count = 0 Then
-                Dim cols = info.Members.Select(Function(m) """" & m.Name & """ " & m.SqlType &
-                                                   If(m Is info.Key, If(m.AutoIncrement, " PRIMARY KEY AUTOINCREMENT", " PRIMARY KEY"), ""))
-                Using cmd = Command("CREATE TABLE """ & info.TableName & """ (" & String.Join(", ", cols) & ")")
-                    cmd.ExecuteNonQuery()
-                End Using
-            Else
-                For Each m In info.Members.Where(Function(x) Not existing.Contains(x.Name))
-                    Using cmd = Command("ALTER TABLE """ & info.TableName & """ ADD COLUMN """ & m.Name & """ " & m.SqlType)
-                        cmd.ExecuteNonQuery()
-                    End Using
-                Next
-            End If
             KnownTables.Add(info.ClassType)
         End Sub
 
@@ -89,44 +73,21 @@ Namespace DevExpress.Xpo
 
     Public NotInheritable Class XpoDefault
 
-        Private Shared _session As Session
-
         Public Shared Property DataLayer As IDataLayer
-
-        ''' <summary>The default session; built on DataLayer when none is set.</summary>
         Public Shared Property Session As Session
-            Get
-                If _session Is Nothing Then _session = New Session()
-                Return _session
-            End Get
-            Set(ByVal value As Session)
-                _session = value
-            End Set
-        End Property
 
         ''' <summary>Opens the SQLite database of "XpoProvider=SQLite;Data Source=path". DatabaseAndSchema
         ''' creates the file and the tables as they are needed; None needs an existing file.</summary>
         Public Shared Function GetDataLayer(ByVal connectionString As String, ByVal autoCreateOption As DB.AutoCreateOption) As IDataLayer
+            Dim b As New Common.DbConnectionStringBuilder() With {.ConnectionString = connectionString}
             Dim provider As Object = Nothing
-            Dim source As Object = Nothing
-            Try
-                Dim b As New Common.DbConnectionStringBuilder()
-                b.ConnectionString = connectionString
-                b.TryGetValue("XpoProvider", provider)
-                b.TryGetValue("Data Source", source)
-            Catch ex As ArgumentException
-                Throw New DB.Exceptions.UnableToOpenDatabaseException(connectionString, ex)
-            End Try
+            b.TryGetValue("XpoProvider", provider)
             If Not String.Equals(CStr(provider), "SQLite", StringComparison.OrdinalIgnoreCase) Then
                 Throw New DB.Exceptions.UnableToOpenDatabaseException(connectionString,
                     New InvalidOperationException("Unknown or missing XpoProvider: '" & CStr(provider) & "'"))
             End If
-            If String.IsNullOrEmpty(CStr(source)) Then
-                Throw New DB.Exceptions.UnableToOpenDatabaseException(connectionString, New ArgumentException("Missing Data Source"))
-            End If
-            Dim sb As New SqliteConnectionStringBuilder()
-            sb.DataSource = CStr(source)
-            sb.FailIfMissing = autoCreateOption <> DB.AutoCreateOption.DatabaseAndSchema
+            Dim sb As New SqliteConnectionStringBuilder() With {.DataSource = CStr(b("Data Source")),
+                .FailIfMissing = autoCreateOption <> DB.AutoCreateOption.DatabaseAndSchema}
             Dim conn As New SqliteConnection(sb.ConnectionString)
             Try
                 conn.Open()
@@ -215,8 +176,8 @@ Namespace DevExpress.Xpo
         Friend ReadOnly Property SqlType As String
             Get
                 Dim t = StoredType
-                If t Is GetType(Integer) OrElse t Is GetType(Long) OrElse t Is GetType(Short) OrElse t Is GetType(Byte) OrElse t Is GetType(Boolean) Then Return "INTEGER"
-                If t Is GetType(Decimal) OrElse t Is GetType(Double) OrElse t Is GetType(Single) Then Return "NUMERIC"
+                If t Is GetType(Integer) Then Return "INTEGER"
+                If t Is GetType(Decimal) Then Return "NUMERIC"
                 If t Is GetType(Date) Then Return "DATETIME"
                 Return "TEXT"
             End Get
@@ -227,28 +188,19 @@ Namespace DevExpress.Xpo
             Return ValueToDb(Prop.GetValue(obj, Nothing))
         End Function
 
-        ''' <summary>A value of this property (or, for a reference, an object or its key) as stored in the column.</summary>
+        ''' <summary>A value of this property (for a reference, the object) as stored in the column.</summary>
         Friend Function ValueToDb(ByVal value As Object) As Object
-            If Reference IsNot Nothing Then
-                If value Is Nothing OrElse TypeOf value Is DBNull Then Return DBNull.Value
-                If TypeOf value Is XPBaseObject Then value = Reference.Key.Prop.GetValue(value, Nothing)
-                Return Reference.Key.ValueToDb(value)
-            End If
-            If value Is Nothing OrElse TypeOf value Is DBNull Then Return DBNull.Value
+            If value Is Nothing Then Return DBNull.Value
+            If Reference IsNot Nothing Then Return Reference.Key.ToDb(value)
             value = ConvertTo(value, Prop.PropertyType)
             If TypeOf value Is Guid Then Return value.ToString()
-            If TypeOf value Is Boolean Then Return If(CBool(value), 1L, 0L)
             Return value
         End Function
 
         Friend Shared Function ConvertTo(ByVal value As Object, ByVal t As Type) As Object
             If value Is Nothing OrElse TypeOf value Is DBNull Then Return If(t.IsValueType, Activator.CreateInstance(t), Nothing)
             If t.IsInstanceOfType(value) Then Return value
-            If t Is GetType(Guid) Then
-                If TypeOf value Is Byte() Then Return New Guid(CType(value, Byte()))
-                Return New Guid(value.ToString())
-            End If
-            If t Is GetType(Date) AndAlso TypeOf value Is String Then Return Date.Parse(CStr(value), CultureInfo.InvariantCulture)
+            If t Is GetType(Guid) Then Return New Guid(value.ToString())
             Return System.Convert.ChangeType(value, t, CultureInfo.InvariantCulture)
         End Function
     End Class
@@ -273,56 +225,46 @@ Namespace DevExpress.Xpo
         End Function
 
         Friend Shared Function [Get](ByVal t As Type) As PersistentClassInfo
-            SyncLock cache
-                Dim info As PersistentClassInfo = Nothing
-                If cache.TryGetValue(t, info) Then Return info
-                If Not IsPersistent(t) Then Throw New ArgumentException(t.FullName & " is not a persistent class")
-                info = New PersistentClassInfo With {.ClassType = t}
-                cache(t) = info
-                Dim readOnlyProps As New List(Of PropertyInfo)
-                Dim level = t
-                While level IsNot GetType(XPBaseObject)
-                    For Each p In level.GetProperties(BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
-                        If p.GetIndexParameters().Length > 0 Then Continue For
-                        If Not (p.CanRead AndAlso p.CanWrite) Then
-                            If p.CanRead Then readOnlyProps.Add(p)
-                            Continue For
-                        End If
-                        Dim m As New PersistentMember With {.Prop = p}
-                        Dim k = p.GetCustomAttribute(Of KeyAttribute)()
-                        If k IsNot Nothing Then
-                            info.Key = m
-                            m.AutoGenerate = k.AutoGenerate
-                            m.AutoIncrement = k.AutoGenerate AndAlso p.PropertyType Is GetType(Integer)
-                        End If
-                        info.Members.Add(m)
-                    Next
-                    level = level.BaseType
-                End While
-                If info.Key Is Nothing Then
-                    cache.Remove(t)
-                    Throw New InvalidOperationException(t.FullName & " has no <Key> property")
-                End If
-                ' Keys first so references to this class (even from itself) can use them.
-                For Each m In info.Members
-                    If IsPersistent(m.Prop.PropertyType) Then m.Reference = [Get](m.Prop.PropertyType)
+            Dim info As PersistentClassInfo = Nothing
+            If cache.TryGetValue(t, info) Then Return info
+            info = New PersistentClassInfo With {.ClassType = t}
+            cache(t) = info
+            Dim readOnlyProps As New List(Of PropertyInfo)
+            Dim level = t
+            While level IsNot GetType(XPBaseObject)
+                For Each p In level.GetProperties(BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
+                    If Not p.CanWrite Then
+                        readOnlyProps.Add(p)
+                        Continue For
+                    End If
+                    Dim m As New PersistentMember With {.Prop = p}
+                    Dim k = p.GetCustomAttribute(Of KeyAttribute)()
+                    If k IsNot Nothing Then
+                        info.Key = m
+                        m.AutoGenerate = k.AutoGenerate
+                        m.AutoIncrement = k.AutoGenerate AndAlso p.PropertyType Is GetType(Integer)
+                    End If
+                    info.Members.Add(m)
                 Next
-                Dim descs As New List(Of PropertyDescriptor)
-                For Each m In info.Members
-                    descs.Add(New PersistentPropertyDescriptor(m, Nothing))
-                Next
-                For Each p In readOnlyProps
-                    descs.Add(New PersistentPropertyDescriptor(Nothing, p))
-                Next
-                info.Descriptors = New PropertyDescriptorCollection(descs.ToArray(), True)
-                Return info
-            End SyncLock
+                level = level.BaseType
+            End While
+            ' Keys first so references to this class (even from itself) can use them.
+            For Each m In info.Members
+                If IsPersistent(m.Prop.PropertyType) Then m.Reference = [Get](m.Prop.PropertyType)
+            Next
+            Dim descs As New List(Of PropertyDescriptor)
+            For Each m In info.Members
+                descs.Add(New PersistentPropertyDescriptor(m, Nothing))
+            Next
+            For Each p In readOnlyProps
+                descs.Add(New PersistentPropertyDescriptor(Nothing, p))
+            Next
+            info.Descriptors = New PropertyDescriptorCollection(descs.ToArray(), True)
+            Return info
         End Function
 
         Friend Function Member(ByVal name As String) As PersistentMember
-            Dim m = Members.FirstOrDefault(Function(x) String.Equals(x.Name, name, StringComparison.OrdinalIgnoreCase))
-            If m Is Nothing Then Throw New ArgumentException("Property '" & name & "' not found in " & ClassType.Name)
-            Return m
+            Return Members.First(Function(x) String.Equals(x.Name, name, StringComparison.OrdinalIgnoreCase))
         End Function
 
         Friend Function KeyOf(ByVal obj As Object) As Object
@@ -363,7 +305,6 @@ Namespace DevExpress.Xpo
         End Property
 
         Public Overrides Function GetValue(ByVal component As Object) As Object
-            If component Is Nothing Then Return Nothing
             Dim v = prop.GetValue(component, Nothing)
             If member IsNot Nothing AndAlso member.Reference IsNot Nothing AndAlso v IsNot Nothing Then
                 Return member.Reference.KeyOf(v)
@@ -372,9 +313,7 @@ Namespace DevExpress.Xpo
         End Function
 
         Public Overrides Sub SetValue(ByVal component As Object, ByVal value As Object)
-            If member Is Nothing Then Throw New NotSupportedException(Name & " is read-only")
             If member.Reference IsNot Nothing Then
-                If TypeOf value Is DBNull Then value = Nothing
                 If value IsNot Nothing AndAlso Not member.Prop.PropertyType.IsInstanceOfType(value) Then
                     value = DirectCast(component, XPBaseObject).Session.GetObjectByKey(member.Prop.PropertyType, value)
                 End If
@@ -438,7 +377,7 @@ Namespace DevExpress.Xpo
 
         Private ReadOnly ownLayer As IDataLayer
         Private ReadOnly identity As New Dictionary(Of Type, Dictionary(Of Object, XPBaseObject))
-        Private ReadOnly collections As New List(Of WeakReference)
+        Private ReadOnly collections As New List(Of XPCollection)
 
         ''' <summary>Works on XpoDefault.DataLayer.</summary>
         Public Sub New()
@@ -459,9 +398,7 @@ Namespace DevExpress.Xpo
 
         Private ReadOnly Property Layer As SqliteDataLayer
             Get
-                Dim l = If(ownLayer, XpoDefault.DataLayer)
-                If l Is Nothing Then Throw New InvalidOperationException("XpoDefault.DataLayer is not set")
-                Return DirectCast(l, SqliteDataLayer)
+                Return DirectCast(If(ownLayer, XpoDefault.DataLayer), SqliteDataLayer)
             End Get
         End Property
 
@@ -536,7 +473,6 @@ Namespace DevExpress.Xpo
             l.EnsureTable(info)
             If obj.IsPersisted Then
                 Dim others = info.Members.Where(Function(m) m IsNot info.Key).ToList()
-                If others.Count = 0 Then Return
                 Dim sets = others.Select(Function(m, i) """" & m.Name & """ = @p" & (i + 1))
                 Dim values = New Object() {info.Key.ToDb(obj)}.Concat(others.Select(Function(m) m.ToDb(obj))).ToArray()
                 Using cmd = l.Command("UPDATE """ & info.TableName & """ SET " & String.Join(", ", sets) & " WHERE """ & info.Key.Name & """ = @p0", values)
@@ -581,7 +517,7 @@ Namespace DevExpress.Xpo
                 IdentityMap(info.ClassType).Remove(info.KeyOf(obj))
             End If
             obj.IsDeleted = True
-            For Each c In LiveCollections()
+            For Each c In collections
                 c.OnObjectDeleted(obj)
             Next
         End Sub
@@ -596,26 +532,13 @@ Namespace DevExpress.Xpo
         Public Sub PurgeDeletedObjects()
         End Sub
 
-        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-            If disposing Then
-                identity.Clear()
-                collections.Clear()
-            End If
-            MyBase.Dispose(disposing)
-        End Sub
-
         Friend Function LoadAll(ByVal classType As Type) As List(Of XPBaseObject)
             Return Query(PersistentClassInfo.Get(classType), "")
         End Function
 
-        Friend Sub RegisterCollection(ByVal c As XPBaseCollection)
-            If Not LiveCollections().Contains(c) Then collections.Add(New WeakReference(c))
+        Friend Sub RegisterCollection(ByVal c As XPCollection)
+            collections.Add(c)
         End Sub
-
-        Private Function LiveCollections() As List(Of XPBaseCollection)
-            collections.RemoveAll(Function(w) Not w.IsAlive)
-            Return collections.Select(Function(w) TryCast(w.Target, XPBaseCollection)).Where(Function(c) c IsNot Nothing).ToList()
-        End Function
 
         Private Function IdentityMap(ByVal classType As Type) As Dictionary(Of Object, XPBaseObject)
             Dim map As Dictionary(Of Object, XPBaseObject) = Nothing
@@ -675,8 +598,9 @@ Namespace DevExpress.Xpo
         End Function
     End Class
 
-    ''' <summary>The objects of one persistent class in a session, as a bindable list (loaded on first use).</summary>
-    Public MustInherit Class XPBaseCollection
+    ''' <summary>The objects of one persistent class in a session, as a bindable list (loaded on first use);
+    ''' the designer sets ObjectType and Session.</summary>
+    Public Class XPCollection
         Inherits Component
         Implements IBindingList, ITypedList, ISupportInitialize
 
@@ -686,38 +610,37 @@ Namespace DevExpress.Xpo
         Private _session As Session
         Private _objectType As Type
         Private _loadingEnabled As Boolean = True
-        Private sortProp As PropertyDescriptor
-        Private sortDir As ListSortDirection
 
         Public Event ListChanged As ListChangedEventHandler Implements IBindingList.ListChanged
 
-        Protected Sub New()
+        Public Sub New(ByVal container As IContainer)
+            container.Add(Me)
         End Sub
 
-        Protected Sub New(ByVal session As Session, ByVal objectType As Type)
+        Friend Sub New(ByVal session As Session, ByVal objectType As Type)
             _session = session
             _objectType = objectType
             session.RegisterCollection(Me)
         End Sub
 
-        Friend Property CollectionSession As Session
+        Public Property Session As Session
             Get
                 Return _session
             End Get
             Set(ByVal value As Session)
                 _session = value
-                If value IsNot Nothing Then value.RegisterCollection(Me)
-                ResetItems()
+                value.RegisterCollection(Me)
+                Reload()
             End Set
         End Property
 
-        Friend Property CollectionType As Type
+        Public Property ObjectType As Type
             Get
                 Return _objectType
             End Get
             Set(ByVal value As Type)
                 _objectType = value
-                ResetItems()
+                Reload()
             End Set
         End Property
 
@@ -733,19 +656,10 @@ Namespace DevExpress.Xpo
             End Set
         End Property
 
-        Private Sub ResetItems()
-            items.Clear()
-            loaded = False
-            OnListChanged(New ListChangedEventArgs(ListChangedType.Reset, -1))
-        End Sub
-
         Private Sub EnsureLoaded()
             If loaded OrElse initializing OrElse Not _loadingEnabled OrElse _session Is Nothing OrElse _objectType Is Nothing Then Return
             loaded = True
-            For Each o In _session.LoadAll(_objectType)
-                If Not items.Contains(o) Then items.Add(o)
-            Next
-            If sortProp IsNot Nothing Then SortItems()
+            items.AddRange(_session.LoadAll(_objectType))
         End Sub
 
         Protected Sub OnListChanged(ByVal e As ListChangedEventArgs)
@@ -754,17 +668,13 @@ Namespace DevExpress.Xpo
 
         Friend Sub OnObjectDeleted(ByVal obj As XPBaseObject)
             Dim i = items.IndexOf(obj)
-            If i >= 0 Then
-                items.RemoveAt(i)
-                OnListChanged(New ListChangedEventArgs(ListChangedType.ItemDeleted, i))
-            End If
+            If i >= 0 Then RemoveAt(i)
         End Sub
 
-        ''' <summary>Reads the objects again from the database.</summary>
+        ''' <summary>Reads the objects again from the database (when next used).</summary>
         Public Sub Reload()
             items.Clear()
             loaded = False
-            EnsureLoaded()
             OnListChanged(New ListChangedEventArgs(ListChangedType.Reset, -1))
         End Sub
 
@@ -807,8 +717,7 @@ Namespace DevExpress.Xpo
         End Property
 
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            EnsureLoaded()
-            Return items.ToArray().GetEnumerator()
+            Return Snapshot().GetEnumerator()
         End Function
 
         Friend Function Snapshot() As List(Of Object)
@@ -825,11 +734,6 @@ Namespace DevExpress.Xpo
             OnListChanged(New ListChangedEventArgs(ListChangedType.Reset, -1))
         End Sub
 
-        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-            If disposing Then items.Clear()
-            MyBase.Dispose(disposing)
-        End Sub
-
 #Region "IList, IBindingList, ITypedList"
 
         Private Function Contains(ByVal value As Object) As Boolean Implements IList.Contains
@@ -842,30 +746,6 @@ Namespace DevExpress.Xpo
             Return items.IndexOf(value)
         End Function
 
-        Private Sub Insert(ByVal index As Integer, ByVal value As Object) Implements IList.Insert
-            EnsureLoaded()
-            items.Insert(index, value)
-            OnListChanged(New ListChangedEventArgs(ListChangedType.ItemAdded, index))
-        End Sub
-
-        Private Sub Clear() Implements IList.Clear
-            items.Clear()
-            loaded = True
-            OnListChanged(New ListChangedEventArgs(ListChangedType.Reset, -1))
-        End Sub
-
-        Private ReadOnly Property IsReadOnly As Boolean Implements IList.IsReadOnly
-            Get
-                Return False
-            End Get
-        End Property
-
-        Private ReadOnly Property IsFixedSize As Boolean Implements IList.IsFixedSize
-            Get
-                Return False
-            End Get
-        End Property
-
         Private Sub CopyTo(ByVal array As Array, ByVal index As Integer) Implements ICollection.CopyTo
             EnsureLoaded()
             DirectCast(items, ICollection).CopyTo(array, index)
@@ -877,98 +757,56 @@ Namespace DevExpress.Xpo
             End Get
         End Property
 
-        Private ReadOnly Property IsSynchronized As Boolean Implements ICollection.IsSynchronized
+        Private ReadOnly Property Supported As Boolean Implements IBindingList.AllowEdit, IBindingList.AllowRemove, IBindingList.SupportsChangeNotification
+            Get
+                Return True
+            End Get
+        End Property
+
+        Private ReadOnly Property Unsupported As Boolean Implements IList.IsReadOnly, IList.IsFixedSize, ICollection.IsSynchronized,
+            IBindingList.AllowNew, IBindingList.SupportsSearching, IBindingList.SupportsSorting, IBindingList.IsSorted
             Get
                 Return False
-            End Get
-        End Property
-
-        Private ReadOnly Property AllowNew As Boolean Implements IBindingList.AllowNew
-            Get
-                Return False
-            End Get
-        End Property
-
-        Private ReadOnly Property AllowEdit As Boolean Implements IBindingList.AllowEdit
-            Get
-                Return True
-            End Get
-        End Property
-
-        Private ReadOnly Property AllowRemove As Boolean Implements IBindingList.AllowRemove
-            Get
-                Return True
-            End Get
-        End Property
-
-        Private ReadOnly Property SupportsChangeNotification As Boolean Implements IBindingList.SupportsChangeNotification
-            Get
-                Return True
-            End Get
-        End Property
-
-        Private ReadOnly Property SupportsSearching As Boolean Implements IBindingList.SupportsSearching
-            Get
-                Return True
-            End Get
-        End Property
-
-        Private ReadOnly Property SupportsSorting As Boolean Implements IBindingList.SupportsSorting
-            Get
-                Return True
-            End Get
-        End Property
-
-        Private ReadOnly Property IsSorted As Boolean Implements IBindingList.IsSorted
-            Get
-                Return sortProp IsNot Nothing
             End Get
         End Property
 
         Private ReadOnly Property SortProperty As PropertyDescriptor Implements IBindingList.SortProperty
             Get
-                Return sortProp
+                Return Nothing
             End Get
         End Property
 
         Private ReadOnly Property SortDirection As ListSortDirection Implements IBindingList.SortDirection
             Get
-                Return sortDir
+                Return ListSortDirection.Ascending
             End Get
         End Property
+
+        Private Sub Insert(ByVal index As Integer, ByVal value As Object) Implements IList.Insert
+            Throw New NotSupportedException()
+        End Sub
+
+        Private Sub Clear() Implements IList.Clear
+            Throw New NotSupportedException()
+        End Sub
 
         Private Function AddNew() As Object Implements IBindingList.AddNew
             Throw New NotSupportedException()
         End Function
 
-        Private Sub AddIndex(ByVal [property] As PropertyDescriptor) Implements IBindingList.AddIndex
-        End Sub
-
-        Private Sub RemoveIndex(ByVal [property] As PropertyDescriptor) Implements IBindingList.RemoveIndex
-        End Sub
-
         Private Sub ApplySort(ByVal [property] As PropertyDescriptor, ByVal direction As ListSortDirection) Implements IBindingList.ApplySort
-            EnsureLoaded()
-            sortProp = [property]
-            sortDir = direction
-            SortItems()
-            OnListChanged(New ListChangedEventArgs(ListChangedType.Reset, -1))
-        End Sub
-
-        Private Sub SortItems()
-            Dim p = sortProp
-            Dim sign = If(sortDir = ListSortDirection.Descending, -1, 1)
-            items.Sort(Function(a, b) sign * System.Collections.Comparer.Default.Compare(p.GetValue(a), p.GetValue(b)))
-        End Sub
-
-        Private Sub RemoveSort() Implements IBindingList.RemoveSort
-            sortProp = Nothing
+            Throw New NotSupportedException()
         End Sub
 
         Private Function Find(ByVal [property] As PropertyDescriptor, ByVal key As Object) As Integer Implements IBindingList.Find
-            EnsureLoaded()
-            Return items.FindIndex(Function(o) Object.Equals([property].GetValue(o), key))
+            Throw New NotSupportedException()
         End Function
+
+        Private Sub NoIndex(ByVal [property] As PropertyDescriptor) Implements IBindingList.AddIndex, IBindingList.RemoveIndex
+        End Sub
+
+        Private Sub RemoveSort() Implements IBindingList.RemoveSort
+        End Sub
 
         Private Function GetItemProperties(ByVal listAccessors() As PropertyDescriptor) As PropertyDescriptorCollection Implements ITypedList.GetItemProperties
             If _objectType Is Nothing Then Return New PropertyDescriptorCollection(Nothing)
@@ -982,36 +820,9 @@ Namespace DevExpress.Xpo
 #End Region
     End Class
 
-    ''' <summary>Designer collection: ObjectType and Session are set by the designer.</summary>
-    Public Class XPCollection
-        Inherits XPBaseCollection
-
-        Public Sub New(ByVal container As IContainer)
-            container.Add(Me)
-        End Sub
-
-        Public Property ObjectType As Type
-            Get
-                Return CollectionType
-            End Get
-            Set(ByVal value As Type)
-                CollectionType = value
-            End Set
-        End Property
-
-        Public Property Session As Session
-            Get
-                Return CollectionSession
-            End Get
-            Set(ByVal value As Session)
-                CollectionSession = value
-            End Set
-        End Property
-    End Class
-
     ''' <summary>All stored objects of T in the session.</summary>
     Public Class XPCollection(Of T)
-        Inherits XPBaseCollection
+        Inherits XPCollection
         Implements IEnumerable(Of T)
 
         Public Sub New(ByVal session As Session)
