@@ -192,6 +192,8 @@ Namespace DevExpress.XtraLayout
         Protected Overrides Sub OnControlAdded(ByVal e As ControlEventArgs)
             MyBase.OnControlAdded(e)
             TrackFocus(e.Control)
+            ' A label that grows with its text may need another height when its text changes.
+            If TypeOf e.Control Is DevExpress.XtraEditors.LabelControl Then AddHandler e.Control.TextChanged, Sub() Arrange()
         End Sub
 
         Private Sub TrackFocus(ByVal c As Control)
@@ -260,6 +262,18 @@ Namespace DevExpress.XtraLayout
             Dim rects As New Dictionary(Of BaseLayoutItem, Rectangle)
             For Each it As BaseLayoutItem In g.Items
                 If it.IsShown Then rects(it) = New Rectangle(it.Location, it.Size)
+            Next
+            ' A label that grows downwards takes the height its wrapped text needs; the items below move down.
+            For Each it As BaseLayoutItem In rects.Keys.ToList()
+                Dim lbl = TryCast(TryCast(it, LayoutControlItem)?.Control, DevExpress.XtraEditors.LabelControl)
+                If lbl Is Nothing OrElse lbl.AutoSizeMode <> DevExpress.XtraEditors.LabelAutoSizeMode.Vertical Then Continue For
+                Dim r As Rectangle = rects(it)
+                Dim grow As Integer = TextRenderer.MeasureText(lbl.Text, lbl.Font, New Size(r.Width, 0), TextFormatFlags.WordBreak).Height + 4 - r.Height
+                If grow <= 0 Then Continue For
+                For Each other As BaseLayoutItem In rects.Keys.ToList()
+                    If rects(other).Y >= r.Bottom Then rects(other) = New Rectangle(rects(other).X, rects(other).Y + grow, rects(other).Width, rects(other).Height)
+                Next
+                rects(it) = New Rectangle(r.X, r.Y, r.Width, r.Height + grow)
             Next
             Dim fullWidth As Integer = g.Extent().Width
             For Each hidden As BaseLayoutItem In g.Items.Where(Function(i) Not i.IsShown).OrderByDescending(Function(i) i.Location.Y)
