@@ -29,15 +29,11 @@ Namespace DevExpress.XtraEditors.Controls
         SmartTag
     End Enum
 
-    ''' <summary>A button shown beside the box of a ButtonEdit.</summary>
+    ''' <summary>A button shown beside the box of a ButtonEdit: its image, else its caption, else a glyph of its kind.</summary>
     Public Class EditorButton
         Implements DevExpress.XtraEditors.ButtonPanel.IBaseButton
 
-        Public Sub New()
-            Me.New(ButtonPredefines.Glyph)
-        End Sub
-
-        Public Sub New(ByVal kind As ButtonPredefines)
+        Public Sub New(Optional ByVal kind As ButtonPredefines = ButtonPredefines.Glyph)
             Me.Kind = kind
         End Sub
 
@@ -48,48 +44,33 @@ Namespace DevExpress.XtraEditors.Controls
                        ByVal superTip As DevExpress.Utils.SuperToolTip, ByVal enableImageTransparency As Boolean)
             Me.Kind = kind
             Me.Caption = caption
-            Me.Enabled = enabled
-            Me.Visible = visible
             Me.Image = image
         End Sub
 
         Public Property Kind As ButtonPredefines
-        Public Property Caption As String = ""
+        Public Property Caption As String
         Public Property Image As Image
-        Public Property Enabled As Boolean = True
-        Public Property Visible As Boolean = True
     End Class
 
-    ''' <summary>The buttons of a ButtonEdit; the editor redraws its buttons when the list changes.</summary>
-    Public Class EditorButtonCollection
-        Inherits Collection(Of EditorButton)
+    ''' <summary>The buttons or items of an editor's settings: tells the settings when one is added, so the editor redraws them.</summary>
+    Public Class NotifyingCollection(Of T)
+        Inherits Collection(Of T)
 
-        Friend Event Changed As EventHandler
+        Private ReadOnly _changed As Action
 
-        Public Sub AddRange(ByVal buttons As EditorButton())
-            For Each b As EditorButton In buttons
-                Add(b)
+        Friend Sub New(ByVal changed As Action)
+            _changed = changed
+        End Sub
+
+        Public Sub AddRange(ByVal items As T())
+            For Each item As T In items
+                Add(item)
             Next
         End Sub
 
-        Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As EditorButton)
+        Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As T)
             MyBase.InsertItem(index, item)
-            RaiseEvent Changed(Me, EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub SetItem(ByVal index As Integer, ByVal item As EditorButton)
-            MyBase.SetItem(index, item)
-            RaiseEvent Changed(Me, EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub RemoveItem(ByVal index As Integer)
-            MyBase.RemoveItem(index)
-            RaiseEvent Changed(Me, EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub ClearItems()
-            MyBase.ClearItems()
-            RaiseEvent Changed(Me, EventArgs.Empty)
+            _changed()
         End Sub
     End Class
 
@@ -103,8 +84,6 @@ Namespace DevExpress.XtraEditors.Controls
         Public ReadOnly Property Button As EditorButton
     End Class
 
-    Public Delegate Sub ButtonPressedEventHandler(ByVal sender As Object, ByVal e As ButtonPressedEventArgs)
-
     ''' <summary>One choice of a RadioGroup: the value it stands for and the text shown.</summary>
     Public Class RadioGroupItem
         Public Sub New(ByVal value As Object, ByVal description As String)
@@ -116,69 +95,13 @@ Namespace DevExpress.XtraEditors.Controls
         Public Property Description As String
     End Class
 
-    ''' <summary>The items of a RadioGroup; the editor rebuilds its buttons when the list changes.</summary>
-    Public Class RadioGroupItemCollection
-        Inherits Collection(Of RadioGroupItem)
-
-        Friend Event Changed As EventHandler
-
-        Public Sub AddRange(ByVal items As RadioGroupItem())
-            For Each it As RadioGroupItem In items
-                Add(it)
-            Next
-        End Sub
-
-        Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As RadioGroupItem)
-            MyBase.InsertItem(index, item)
-            RaiseEvent Changed(Me, EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub SetItem(ByVal index As Integer, ByVal item As RadioGroupItem)
-            MyBase.SetItem(index, item)
-            RaiseEvent Changed(Me, EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub RemoveItem(ByVal index As Integer)
-            MyBase.RemoveItem(index)
-            RaiseEvent Changed(Me, EventArgs.Empty)
-        End Sub
-
-        Protected Overrides Sub ClearItems()
-            MyBase.ClearItems()
-            RaiseEvent Changed(Me, EventArgs.Empty)
-        End Sub
-    End Class
-
-    ''' <summary>A column of a lookup's drop-down list.</summary>
+    ''' <summary>A column of a lookup's drop-down list (ignored: the list shows the DisplayMember of each row).</summary>
     Public Class LookUpColumnInfo
         Public Sub New(ByVal fieldName As String, ByVal caption As String, ByVal width As Integer,
                        ByVal formatType As DevExpress.Utils.FormatType, ByVal formatString As String, ByVal visible As Boolean,
-                       ByVal alignment As DevExpress.Utils.HorzAlignment)
-            Me.FieldName = fieldName
-            Me.Caption = caption
-            Me.Width = width
-            Me.FormatType = formatType
-            Me.FormatString = formatString
-            Me.Visible = visible
-            Me.Alignment = alignment
+                       ByVal alignment As DevExpress.Utils.HorzAlignment, Optional ByVal sortOrder As DevExpress.Data.ColumnSortOrder = DevExpress.Data.ColumnSortOrder.None,
+                       Optional ByVal allowSort As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default)
         End Sub
-
-        Public Sub New(ByVal fieldName As String, ByVal caption As String, ByVal width As Integer,
-                       ByVal formatType As DevExpress.Utils.FormatType, ByVal formatString As String, ByVal visible As Boolean,
-                       ByVal alignment As DevExpress.Utils.HorzAlignment, ByVal sortOrder As DevExpress.Data.ColumnSortOrder,
-                       ByVal allowSort As DevExpress.Utils.DefaultBoolean)
-            Me.New(fieldName, caption, width, formatType, formatString, visible, alignment)
-            Me.SortOrder = sortOrder
-        End Sub
-
-        Public Property FieldName As String
-        Public Property Caption As String
-        Public Property Width As Integer
-        Public Property FormatType As DevExpress.Utils.FormatType
-        Public Property FormatString As String
-        Public Property Visible As Boolean
-        Public Property Alignment As DevExpress.Utils.HorzAlignment
-        Public Property SortOrder As DevExpress.Data.ColumnSortOrder
     End Class
 
 End Namespace

@@ -56,7 +56,6 @@ Namespace DevExpress.XtraEditors
 
         Public Sub New()
             If WindowsFormsSettings.DefaultFont IsNot Nothing Then Font = WindowsFormsSettings.DefaultFont
-            AddHandler Appearance.Changed, Sub(s, e) Appearance.ApplyTo(Me)
         End Sub
 
         Public ReadOnly Property Appearance As New AppearanceObject
@@ -68,10 +67,7 @@ Namespace DevExpress.XtraEditors
 
         Public Sub New()
             If WindowsFormsSettings.DefaultFont IsNot Nothing Then Font = WindowsFormsSettings.DefaultFont
-            AddHandler Appearance.Changed, Sub(s, e) Appearance.ApplyTo(Me)
         End Sub
-
-        Public ReadOnly Property Appearance As New AppearanceObject
     End Class
 
     ''' <summary>Message boxes shown as an XtraMessageBoxForm.</summary>
@@ -96,10 +92,8 @@ Namespace DevExpress.XtraEditors
     Public Class XtraMessageBoxForm
         Inherits XtraForm
 
-        Private ReadOnly _message As String
-
         Public Sub New(ByVal text As String, ByVal caption As String, ByVal buttons As MessageBoxButtons, ByVal icon As MessageBoxIcon)
-            _message = If(text, "")
+            Message = If(text, "")
             Me.Text = If(caption, "")
             FormBorderStyle = FormBorderStyle.FixedDialog
             MaximizeBox = False
@@ -109,11 +103,8 @@ Namespace DevExpress.XtraEditors
 
             Dim answers As DialogResult()
             Select Case buttons
-                Case MessageBoxButtons.OKCancel : answers = {DialogResult.OK, DialogResult.Cancel}
                 Case MessageBoxButtons.AbortRetryIgnore : answers = {DialogResult.Abort, DialogResult.Retry, DialogResult.Ignore}
-                Case MessageBoxButtons.YesNoCancel : answers = {DialogResult.Yes, DialogResult.No, DialogResult.Cancel}
                 Case MessageBoxButtons.YesNo : answers = {DialogResult.Yes, DialogResult.No}
-                Case MessageBoxButtons.RetryCancel : answers = {DialogResult.Retry, DialogResult.Cancel}
                 Case Else : answers = {DialogResult.OK}
             End Select
 
@@ -131,8 +122,8 @@ Namespace DevExpress.XtraEditors
                 Controls.Add(New PictureBox With {.Image = sysIcon.ToBitmap(), .SizeMode = PictureBoxSizeMode.AutoSize, .Location = New Point(margin, margin)})
                 left += 32 + margin
             End If
-            Dim textSize As Size = TextRenderer.MeasureText(_message, Font, New Size(460, 0), TextFormatFlags.WordBreak)
-            Dim label As New Label With {.Text = _message, .Location = New Point(left, margin), .Size = New Size(textSize.Width + 4, textSize.Height + 4)}
+            Dim textSize As Size = TextRenderer.MeasureText(Message, Font, New Size(460, 0), TextFormatFlags.WordBreak)
+            Dim label As New Label With {.Text = Message, .Location = New Point(left, margin), .Size = New Size(textSize.Width + 4, textSize.Height + 4)}
             Controls.Add(label)
 
             Dim buttonSize As New Size(Math.Max(80, TextRenderer.MeasureText("Cancel", Font).Width + 20), TextRenderer.MeasureText("Ag", Font).Height + 12)
@@ -144,17 +135,13 @@ Namespace DevExpress.XtraEditors
                 Dim b As New Button With {.Text = answer.ToString(), .DialogResult = answer, .Size = buttonSize, .Location = New Point(x, top)}
                 Controls.Add(b)
                 If AcceptButton Is Nothing Then AcceptButton = b
-                If answer = DialogResult.Cancel OrElse answers.Length = 1 Then CancelButton = b
+                If answers.Length = 1 Then CancelButton = b
                 x += buttonSize.Width + 6
             Next
             ClientSize = New Size(width, top + buttonSize.Height + margin)
         End Sub
 
         Public ReadOnly Property Message As String
-            Get
-                Return _message
-            End Get
-        End Property
     End Class
 
     ''' <summary>Image settings of a SimpleButton: the image and where it stands beside the text.</summary>
@@ -181,13 +168,7 @@ Namespace DevExpress.XtraEditors
             End Get
             Set(ByVal value As ImageLocation)
                 _location = value
-                If value = ImageLocation.MiddleCenter Then
-                    _owner.TextImageRelation = TextImageRelation.Overlay
-                    _owner.ImageAlign = ContentAlignment.MiddleCenter
-                Else
-                    _owner.TextImageRelation = TextImageRelation.ImageBeforeText
-                    _owner.ImageAlign = If(value = ImageLocation.MiddleLeft, ContentAlignment.MiddleLeft, ContentAlignment.MiddleCenter)
-                End If
+                _owner.ImageAlign = If(value = ImageLocation.MiddleLeft, ContentAlignment.MiddleLeft, ContentAlignment.MiddleCenter)
             End Set
         End Property
     End Class
@@ -195,8 +176,6 @@ Namespace DevExpress.XtraEditors
     ''' <summary>A push button; with AllowFocus False a click leaves the focus where it was.</summary>
     Public Class SimpleButton
         Inherits Button
-
-        Private _allowFocus As Boolean = True
 
         Public Sub New()
             TextImageRelation = TextImageRelation.ImageBeforeText
@@ -210,10 +189,9 @@ Namespace DevExpress.XtraEditors
 
         Public Property AllowFocus As Boolean
             Get
-                Return _allowFocus
+                Return GetStyle(ControlStyles.Selectable)
             End Get
             Set(ByVal value As Boolean)
-                _allowFocus = value
                 SetStyle(ControlStyles.Selectable, value)
             End Set
         End Property
@@ -268,14 +246,13 @@ Namespace DevExpress.XtraEditors
     Public Class BaseEdit
         Inherits Control
 
-        Private ReadOnly _properties As RepositoryItem
         Private _editValue As Object
 
         Public Event EditValueChanged As EventHandler
 
         Public Sub New()
-            _properties = CreateProperties()
-            AddHandler _properties.Changed, Sub(s, e) OnPropertiesChanged()
+            Properties = CreateProperties()
+            AddHandler Properties.Changed, Sub(s, e) OnPropertiesChanged()
         End Sub
 
         Protected Overridable Function CreateProperties() As RepositoryItem
@@ -283,10 +260,6 @@ Namespace DevExpress.XtraEditors
         End Function
 
         Public ReadOnly Property Properties As RepositoryItem
-            Get
-                Return _properties
-            End Get
-        End Property
 
         Public Property StyleController As Object
 
@@ -319,7 +292,7 @@ Namespace DevExpress.XtraEditors
 
         ''' <summary>Called when a shown setting in Properties changed.</summary>
         Protected Overridable Sub OnPropertiesChanged()
-            _properties.Appearance.ApplyTo(Me)
+            Properties.Appearance.ApplyTo(Me)
         End Sub
     End Class
 
@@ -344,7 +317,6 @@ Namespace DevExpress.XtraEditors
             AddHandler _box.TextChanged, AddressOf Box_TextChanged
             AddHandler _box.KeyDown, AddressOf Box_KeyDown
             AddHandler _box.KeyPress, Sub(s, e) OnKeyPress(e)
-            AddHandler _box.KeyUp, Sub(s, e) OnKeyUp(e)
             Controls.Add(_box)
             Size = New Size(100, 20)
         End Sub
@@ -364,14 +336,10 @@ Namespace DevExpress.XtraEditors
 
         Public Overrides Property Text As String
             Get
-                Return If(_box Is Nothing, MyBase.Text, _box.Text)
+                Return _box.Text
             End Get
             Set(ByVal value As String)
-                If _box Is Nothing Then
-                    MyBase.Text = value
-                Else
-                    _box.Text = value
-                End If
+                _box.Text = value
             End Set
         End Property
 
@@ -457,7 +425,7 @@ Namespace DevExpress.XtraEditors
 
         Private ReadOnly _buttons As New List(Of Control)
 
-        Public Event ButtonClick As ButtonPressedEventHandler
+        Public Event ButtonClick As EventHandler(Of ButtonPressedEventArgs)
 
         Protected Overrides Function CreateProperties() As RepositoryItem
             Return New RepositoryItemButtonEdit()
@@ -471,18 +439,13 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnPropertiesChanged()
             MyBase.OnPropertiesChanged()
-            ShowButtons()
-        End Sub
-
-        Private Sub ShowButtons()
             For Each b As Control In _buttons
                 Controls.Remove(b)
                 b.Dispose()
             Next
             _buttons.Clear()
             For Each eb As EditorButton In Properties.Buttons
-                If Not eb.Visible Then Continue For
-                Dim b As New SimpleButton With {.AllowFocus = False, .Dock = DockStyle.Right, .Enabled = eb.Enabled}
+                Dim b As New SimpleButton With {.AllowFocus = False, .Dock = DockStyle.Right}
                 If eb.Image IsNot Nothing Then
                     b.Image = eb.Image
                 ElseIf Not String.IsNullOrEmpty(eb.Caption) Then
@@ -491,8 +454,7 @@ Namespace DevExpress.XtraEditors
                     b.Text = If(eb.Kind = ButtonPredefines.Combo, "▼", "...")
                 End If
                 b.Width = Math.Max(24, TextRenderer.MeasureText(b.Text, Font).Width + 10)
-                Dim pressed As EditorButton = eb
-                AddHandler b.Click, Sub(s, e) RaiseEvent ButtonClick(Me, New ButtonPressedEventArgs(pressed))
+                AddHandler b.Click, Sub(s, e) RaiseEvent ButtonClick(Me, New ButtonPressedEventArgs(eb))
                 Controls.Add(b)
                 _buttons.Add(b)
             Next
@@ -712,7 +674,7 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
             Dim img As Image = TryCast(EditValue, Image)
-            If img Is Nothing OrElse img.Width = 0 OrElse img.Height = 0 Then Exit Sub
+            If img Is Nothing Then Exit Sub
             If Properties.SizeMode = PictureSizeMode.Zoom Then
                 Dim scale As Single = Math.Min(ClientSize.Width / CSng(img.Width), ClientSize.Height / CSng(img.Height))
                 Dim w As Integer = CInt(img.Width * scale)
@@ -732,16 +694,6 @@ Namespace DevExpress.XtraEditors
             Controls.Add(New ProgressBar With {.Style = ProgressBarStyle.Marquee, .Dock = DockStyle.Fill})
             Size = New Size(100, 18)
         End Sub
-
-        Protected Overrides Function CreateProperties() As RepositoryItem
-            Return New RepositoryItemMarqueeProgressBar()
-        End Function
-
-        Public Shadows ReadOnly Property Properties As RepositoryItemMarqueeProgressBar
-            Get
-                Return CType(MyBase.Properties, RepositoryItemMarqueeProgressBar)
-            End Get
-        End Property
     End Class
 
 End Namespace

@@ -18,7 +18,6 @@ Namespace DevExpress.XtraEditors.Repository
 
         Public Property Name As String
         Public Property AutoHeight As Boolean = True
-        Public Property [ReadOnly] As Boolean
         Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject
 
         Protected Sub OnChanged()
@@ -43,11 +42,7 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemButtonEdit
         Inherits RepositoryItemTextEdit
 
-        Public Sub New()
-            AddHandler Buttons.Changed, Sub(s, e) OnChanged()
-        End Sub
-
-        Public ReadOnly Property Buttons As New EditorButtonCollection
+        Public ReadOnly Property Buttons As New NotifyingCollection(Of EditorButton)(AddressOf OnChanged)
     End Class
 
     ''' <summary>Settings of a SearchControl: the control whose rows its text filters.</summary>
@@ -73,24 +68,10 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemRadioGroup
         Inherits RepositoryItem
 
-        Private _columns As Integer
+        Public ReadOnly Property Items As New NotifyingCollection(Of RadioGroupItem)(AddressOf OnChanged)
 
-        Public Sub New()
-            AddHandler Items.Changed, Sub(s, e) OnChanged()
-        End Sub
-
-        Public ReadOnly Property Items As New RadioGroupItemCollection
-
-        ''' <summary>Items per row; 0 puts them all in one row.</summary>
+        ''' <summary>Items per row; 0 puts them all in one row. Read when the items are placed.</summary>
         Public Property Columns As Integer
-            Get
-                Return _columns
-            End Get
-            Set(ByVal value As Integer)
-                _columns = value
-                OnChanged()
-            End Set
-        End Property
     End Class
 
     ''' <summary>A text shown under a track bar at a value (stored).</summary>
@@ -102,9 +83,8 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemTrackBar
         Inherits RepositoryItem
 
-        Private _minimum As Integer = 0
+        Private _minimum As Integer
         Private _maximum As Integer = 10
-        Private _largeChange As Integer = 5
 
         Public ReadOnly Property Labels As New List(Of TrackBarLabel)
         Public ReadOnly Property LabelAppearance As New DevExpress.Utils.AppearanceObject
@@ -116,7 +96,6 @@ Namespace DevExpress.XtraEditors.Repository
             End Get
             Set(ByVal value As Integer)
                 _minimum = value
-                If _maximum < value Then _maximum = value
                 OnChanged()
             End Set
         End Property
@@ -127,20 +106,12 @@ Namespace DevExpress.XtraEditors.Repository
             End Get
             Set(ByVal value As Integer)
                 _maximum = value
-                If _minimum > value Then _minimum = value
                 OnChanged()
             End Set
         End Property
 
-        Public Property LargeChange As Integer
-            Get
-                Return _largeChange
-            End Get
-            Set(ByVal value As Integer)
-                _largeChange = value
-                OnChanged()
-            End Set
-        End Property
+        ''' <summary>Read when the range is applied (the designer sets it before Minimum and Maximum).</summary>
+        Public Property LargeChange As Integer = 5
     End Class
 
     Public Class RepositoryItemPictureEdit
@@ -150,10 +121,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property BorderStyle As BorderStyles
         Public Property AllowFocused As Boolean = True
         Public Property ShowMenu As Boolean = True
-    End Class
-
-    Public Class RepositoryItemMarqueeProgressBar
-        Inherits RepositoryItem
     End Class
 
 End Namespace

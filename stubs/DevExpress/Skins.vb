@@ -16,20 +16,11 @@ End Namespace
 Namespace DevExpress.LookAndFeel
 
     Public Class UserLookAndFeel
-        Private Shared ReadOnly _default As New UserLookAndFeel()
+        Public Shared ReadOnly Property [Default] As New UserLookAndFeel()
 
-        Public Shared ReadOnly Property [Default] As UserLookAndFeel
-            Get
-                Return _default
-            End Get
-        End Property
-
-        ''' <summary>Chooses the skin by name (stored; the look stays that of Windows Forms).</summary>
+        ''' <summary>Chooses the skin by name (ignored; the look stays that of Windows Forms).</summary>
         Public Sub SetSkinStyle(ByVal skinName As String)
-            _skinName = skinName
         End Sub
-
-        Private _skinName As String
     End Class
 
 End Namespace

@@ -23,18 +23,13 @@ Namespace DevExpress.XtraSplashScreen
     ''' <summary>Shows one splash or wait form at a time and passes updates on to it.</summary>
     Public Class SplashScreenManager
 
-        Private Shared ReadOnly _manager As New SplashScreenManager()
         Private Shared _form As Form
 
         Private Sub New()
         End Sub
 
         ''' <summary>The manager of the shown form; its calls do nothing while no form is shown.</summary>
-        Public Shared ReadOnly Property [Default] As SplashScreenManager
-            Get
-                Return _manager
-            End Get
-        End Property
+        Public Shared ReadOnly Property [Default] As New SplashScreenManager()
 
         Private Shared ReadOnly Property Shown As Form
             Get
@@ -47,12 +42,9 @@ Namespace DevExpress.XtraSplashScreen
             ShowForm(Nothing, type, useFadeIn, useFadeOut, True)
         End Sub
 
-        ''' <summary>Shows a new form of the given type, centred on parent when there is one.</summary>
+        ''' <summary>Shows a new form of the given type, centred on parent when there is one; does nothing while one is shown.</summary>
         Public Shared Sub ShowForm(ByVal parent As Form, ByVal type As Type, ByVal useFadeIn As Boolean, ByVal useFadeOut As Boolean, ByVal throwOnError As Boolean)
-            If Shown IsNot Nothing Then
-                If throwOnError Then Throw New InvalidOperationException("A splash form is already shown.")
-                Exit Sub
-            End If
+            If Shown IsNot Nothing Then Exit Sub
             Dim f As Form = CType(Activator.CreateInstance(type), Form)
             Dim onParent As Boolean = parent IsNot Nothing AndAlso Not parent.IsDisposed AndAlso parent.Visible
             If onParent Then
@@ -71,41 +63,32 @@ Namespace DevExpress.XtraSplashScreen
             f.Refresh()
         End Sub
 
-        ''' <summary>Closes the shown splash or wait form.</summary>
+        ''' <summary>Closes the shown splash or wait form, if any.</summary>
         Public Shared Sub CloseForm(ByVal throwOnError As Boolean)
             Dim f As Form = Shown
-            If f Is Nothing Then
-                If throwOnError Then Throw New InvalidOperationException("No splash form is shown.")
-                Exit Sub
-            End If
+            If f Is Nothing Then Exit Sub
             _form = Nothing
             f.Close()
             f.Dispose()
         End Sub
 
         Public Sub SendCommand(ByVal cmd As [Enum], ByVal arg As Object)
-            Dim f As Form = Shown
-            If TypeOf f Is SplashScreen Then
-                CType(f, SplashScreen).ProcessCommand(cmd, arg)
-            ElseIf TypeOf f Is DevExpress.XtraWaitForm.WaitForm Then
-                CType(f, DevExpress.XtraWaitForm.WaitForm).ProcessCommand(cmd, arg)
-            Else
-                Exit Sub
-            End If
-            f.Refresh()
+            Update(Of SplashScreen)(Sub(f) f.ProcessCommand(cmd, arg))
         End Sub
 
         Public Sub SetWaitFormCaption(ByVal caption As String)
-            Dim f As DevExpress.XtraWaitForm.WaitForm = TryCast(Shown, DevExpress.XtraWaitForm.WaitForm)
-            If f Is Nothing Then Exit Sub
-            f.SetCaption(caption)
-            f.Refresh()
+            Update(Of DevExpress.XtraWaitForm.WaitForm)(Sub(f) f.SetCaption(caption))
         End Sub
 
         Public Sub SetWaitFormDescription(ByVal description As String)
-            Dim f As DevExpress.XtraWaitForm.WaitForm = TryCast(Shown, DevExpress.XtraWaitForm.WaitForm)
+            Update(Of DevExpress.XtraWaitForm.WaitForm)(Sub(f) f.SetDescription(description))
+        End Sub
+
+        ''' <summary>Passes an update on to the shown form when it is a T, and repaints it.</summary>
+        Private Shared Sub Update(Of T As Form)(ByVal change As Action(Of T))
+            Dim f As T = TryCast(Shown, T)
             If f Is Nothing Then Exit Sub
-            f.SetDescription(description)
+            change(f)
             f.Refresh()
         End Sub
     End Class
@@ -150,8 +133,6 @@ Namespace DevExpress.XtraWaitForm
         Public Sub New()
             SetStyle(ControlStyles.ResizeRedraw Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.SupportsTransparentBackColor Or ControlStyles.UserPaint, True)
             AddHandler Appearance.Changed, Sub(s, e) Appearance.ApplyTo(Me)
-            AddHandler AppearanceCaption.Changed, Sub(s, e) Invalidate()
-            AddHandler AppearanceDescription.Changed, Sub(s, e) Invalidate()
         End Sub
 
         Public ReadOnly Property Appearance As New AppearanceObject

@@ -35,12 +35,10 @@ Namespace DevExpress.Utils
         Top
     End Enum
 
-    ''' <summary>A keyboard shortcut of an editor button (stored).</summary>
+    ''' <summary>A keyboard shortcut of an editor button (ignored).</summary>
     Public Class KeyShortcut
         Public Sub New(ByVal key As Keys)
-            Me.Key = key
         End Sub
-        Public ReadOnly Property Key As Keys
     End Class
 
     ''' <summary>A rich tooltip (never shown by the stand-in).</summary>
@@ -53,50 +51,18 @@ Namespace DevExpress.Utils
         Public Property FormatString As String = ""
     End Class
 
+    ''' <summary>Alignment and wrapping of a text (stored).</summary>
     Public Class TextOptions
-        Friend Event Changed As EventHandler
-        Private _h As HorzAlignment
-        Private _v As VertAlignment
-        Private _w As WordWrap
-
         Public Property HAlignment As HorzAlignment
-            Get
-                Return _h
-            End Get
-            Set(ByVal value As HorzAlignment)
-                _h = value
-                RaiseEvent Changed(Me, EventArgs.Empty)
-            End Set
-        End Property
-
         Public Property VAlignment As VertAlignment
-            Get
-                Return _v
-            End Get
-            Set(ByVal value As VertAlignment)
-                _v = value
-                RaiseEvent Changed(Me, EventArgs.Empty)
-            End Set
-        End Property
-
         Public Property WordWrap As WordWrap
-            Get
-                Return _w
-            End Get
-            Set(ByVal value As WordWrap)
-                _w = value
-                RaiseEvent Changed(Me, EventArgs.Empty)
-            End Set
-        End Property
     End Class
 
     ''' <summary>Which appearance settings are meant to be used (stored).</summary>
     Public Class AppearanceOptions
         Public Property UseFont As Boolean
         Public Property UseBackColor As Boolean
-        Public Property UseForeColor As Boolean
         Public Property UseTextOptions As Boolean
-        Public Property UseImage As Boolean
     End Class
 
     ''' <summary>
@@ -107,14 +73,10 @@ Namespace DevExpress.Utils
         Friend Event Changed As EventHandler
 
         Private _font As Font
-        Private _foreColor As Color = Color.Empty
-        Private _backColor As Color = Color.Empty
+        Private _foreColor As Color
+        Private _backColor As Color
         Private _image As Image
         Private _imageAlign As ContentAlignment = ContentAlignment.MiddleCenter
-
-        Public Sub New()
-            AddHandler TextOptions.Changed, Sub(s, e) OnChanged()
-        End Sub
 
         Public ReadOnly Property TextOptions As New TextOptions
         Public ReadOnly Property Options As New AppearanceOptions
@@ -177,13 +139,7 @@ Namespace DevExpress.Utils
         Friend Sub ApplyTo(ByVal target As Control)
             If _font IsNot Nothing Then target.Font = _font
             If Not _foreColor.IsEmpty Then target.ForeColor = _foreColor
-            If Not _backColor.IsEmpty Then
-                Try
-                    target.BackColor = _backColor
-                Catch ex As ArgumentException
-                    ' Transparent is refused by controls that can't show it: keep their colour.
-                End Try
-            End If
+            If Not _backColor.IsEmpty Then target.BackColor = _backColor
         End Sub
     End Class
 
