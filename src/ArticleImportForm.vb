@@ -69,6 +69,7 @@ Public NotInheritable Class ArticleImportForm
             Me.Spreadsheet.LoadDocument(Me.pathFileIn)
             Me.Spreadsheet.ActiveWorksheet.Columns.AutoFit(0, 20)
         Catch
+            Startup.GetMainForm().closeWaitForm()
             DevExpress.XtraEditors.XtraMessageBox.Show("Impossibile caricare il file Excel.", "errore",
                                                        System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
             ' Abort tells the caller that the file could not be opened.

@@ -21,7 +21,7 @@ Public Class frmSettings
     End Sub
     Private Sub GetSettingsInterfaccia()
         FontSizeTrackBar.EditValue = ConfigValues.GetConnectionLimit()
-        PrecisionTrackBar.EditValue = ConfigValues.GetRetryInterval()
+        PrecisionTrackBar.EditValue = ConfigValues.GetRetryInterval() * 2
     End Sub
 
     Private Sub SetSettingsInterfaccia()

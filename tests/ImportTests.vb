@@ -148,5 +148,6 @@ Public Class ImportTests
         Assert.True(Ui.Done)
         Assert.Equal("Impossibile caricare il file Excel.", Ui.Messages.Single())
         Assert.False(shown)
+        Assert.Empty(Application.OpenForms.OfType(Of WaitForm1)())
     End Sub
 End Class

@@ -97,10 +97,10 @@ Public Class LicenceAndSettingsTests
             Assert.Equal("bande", k.OpenSubKey("frmLetture").GetValue("tipoLayout"))
         End Using
 
-        ' Shown again: the stored scale is the halved one, on a bar of whole steps (3.5 → 4).
+        ' Shown again on the user's scale: the stored 3.5 is shown as 7.
         ClickHomeTile(main, Function(m) m.tiSoftwareUpdates)
         f = Application.OpenForms.OfType(Of frmSettings)().Single()
-        Assert.Equal({18, 4}, {CInt(f.FontSizeTrackBar.EditValue), CInt(f.PrecisionTrackBar.EditValue)})
+        Assert.Equal({18, 7}, {CInt(f.FontSizeTrackBar.EditValue), CInt(f.PrecisionTrackBar.EditValue)})
         Assert.Equal({"bande", "display"}, {CStr(f.LayoutTypeRadio.EditValue), CStr(f.SecondaryRadio.EditValue)})
 
         f.FontSizeTrackBar.EditValue = 12
@@ -109,6 +109,11 @@ Public Class LicenceAndSettingsTests
         Assert.True(f.IsDisposed)
         Assert.Equal(18, ConfigValues.GetConnectionLimit())
         Assert.Equal("bande", frmLetture.tipoLayout)
+
+        ' Saved again untouched: the stored scale stays the same.
+        ClickHomeTile(main, Function(m) m.tiSoftwareUpdates)
+        Application.OpenForms.OfType(Of frmSettings)().Single().SaveButton.PerformClick()
+        Assert.Equal(3.5D, ConfigValues.GetRetryInterval())
     End Sub
 
     <Fact>

@@ -195,6 +195,11 @@ Public Class ReadingsTests
         Dim saved = StoredReadings().Single()
         Assert.Equal(700, saved.qta)
         Assert.Equal("DADO", saved.idArticolo.idArticolo)
+
+        ' A code typed but not left: the action key looks it up first, as a click on Save does.
+        f.SearchEdit.Text = "art2"
+        f.Scanner.KeyR2C4.PerformClick()
+        Assert.Equal("ART2", StoredReadings().OrderBy(Function(r) r.dataCreazione).Last().idArticolo.idArticolo)
     End Sub
 
     <Fact>

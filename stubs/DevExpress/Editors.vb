@@ -205,9 +205,11 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        ''' <summary>Clicks the button; works for buttons that can't take the focus, and for ones not on screen.</summary>
+        ''' <summary>Clicks the button; works for buttons that can't take the focus, and for ones not on screen.
+        ''' A button that can takes the focus first, as with a mouse click, so the box being left is validated.</summary>
         Public Shadows Sub PerformClick()
             If CanSelect Then
+                Focus()
                 MyBase.PerformClick()
             ElseIf Enabled Then
                 OnClick(EventArgs.Empty)
