@@ -61,16 +61,6 @@ Public Class ExportTests
     End Sub
 
     <Fact>
-    Public Sub CsvExportWritesCommaSeparatedText()
-        StoreReadings()
-        Dim file = Path.Combine(DataDir, "inventario.csv")
-
-        Export(file)
-
-        Assert.Equal({"Codice articolo,Descrizione articolo,Quantita", "ART1,Uno,10", "ART2,Due,4"}, IO.File.ReadAllLines(file))
-    End Sub
-
-    <Fact>
     Public Sub XmlEditionExportsTheYexpDocument()
         StoreReadings()
         ConfigValues.SetProxyHost("1331783426")

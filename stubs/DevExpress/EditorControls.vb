@@ -76,12 +76,6 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Class ButtonPressedEventArgs
         Inherits EventArgs
-
-        Public Sub New(ByVal button As EditorButton)
-            Me.Button = button
-        End Sub
-
-        Public ReadOnly Property Button As EditorButton
     End Class
 
     ''' <summary>One choice of a RadioGroup: the value it stands for and the text shown.</summary>

@@ -456,22 +456,16 @@ Namespace DevExpress.XtraEditors
                     b.Text = If(eb.Kind = ButtonPredefines.Combo, "▼", "...")
                 End If
                 b.Width = Math.Max(24, TextRenderer.MeasureText(b.Text, Font).Width + 10)
-                AddHandler b.Click, Sub(s, e) RaiseEvent ButtonClick(Me, New ButtonPressedEventArgs(eb))
+                AddHandler b.Click, Sub(s, e) RaiseEvent ButtonClick(Me, New ButtonPressedEventArgs())
                 Controls.Add(b)
                 _buttons.Add(b)
             Next
         End Sub
     End Class
 
-    ''' <summary>A search box: its text filters the rows of its Client grid; the clear button empties it.</summary>
+    ''' <summary>A search box for its Client grid.</summary>
     Public Class SearchControl
         Inherits ButtonEdit
-
-        Public Sub New()
-            AddHandler ButtonClick, Sub(s, e)
-                                        If TypeOf e.Button Is ClearButton Then Text = ""
-                                    End Sub
-        End Sub
 
         Protected Overrides Function CreateProperties() As RepositoryItem
             Return New RepositoryItemSearchControl()
@@ -491,13 +485,6 @@ Namespace DevExpress.XtraEditors
                 Properties.Client = value
             End Set
         End Property
-
-        Protected Overrides Sub OnEditValueChanged()
-            MyBase.OnEditValueChanged()
-            Dim grid As DevExpress.XtraGrid.GridControl = TryCast(Client, DevExpress.XtraGrid.GridControl)
-            Dim view As DevExpress.XtraGrid.Views.Grid.GridView = If(grid Is Nothing, Nothing, TryCast(grid.MainView, DevExpress.XtraGrid.Views.Grid.GridView))
-            If view IsNot Nothing Then view.ApplyFindFilter(Text)
-        End Sub
     End Class
 
     ''' <summary>A group of radio buttons, one per Properties.Items entry; EditValue is the chosen item's Value.</summary>

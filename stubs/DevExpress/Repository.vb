@@ -45,7 +45,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public ReadOnly Property Buttons As New NotifyingCollection(Of EditorButton)(AddressOf OnChanged)
     End Class
 
-    ''' <summary>Settings of a SearchControl: the control whose rows its text filters.</summary>
+    ''' <summary>Settings of a SearchControl: the control it searches.</summary>
     Public Class RepositoryItemSearchControl
         Inherits RepositoryItemButtonEdit
 
@@ -55,9 +55,6 @@ Namespace DevExpress.XtraEditors.Repository
     ''' <summary>The button of a SearchControl that clears its text.</summary>
     Public Class ClearButton
         Inherits EditorButton
-        Public Sub New()
-            Caption = "x"
-        End Sub
     End Class
 
     ''' <summary>The search button of a SearchControl.</summary>

@@ -104,13 +104,6 @@ Namespace DevExpress.XtraWaitForm
         Public Sub New()
             FormBorderStyle = FormBorderStyle.None
             ShowInTaskbar = False
-            Padding = New Padding(1)
-        End Sub
-
-        ''' <summary>A thin frame, since the window has no border of its own.</summary>
-        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
-            MyBase.OnPaint(e)
-            ControlPaint.DrawBorder(e.Graphics, ClientRectangle, SystemColors.ControlDark, ButtonBorderStyle.Solid)
         End Sub
 
         Public Overridable Sub SetCaption(ByVal caption As String)

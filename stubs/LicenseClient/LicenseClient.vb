@@ -23,12 +23,7 @@ End Enum
 
 Public Class LicenseClient
 
-    Private ReadOnly m_productId As String
-    Private ReadOnly m_path As String
-
     Public Sub New(ByVal productId As String, ByVal path As String)
-        m_productId = productId
-        m_path = path
     End Sub
 
     ''' <summary>The licence check: always refused.</summary>
