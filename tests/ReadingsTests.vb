@@ -57,9 +57,8 @@ Public Class ReadingsTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>A mouse click: the button takes the focus (when it can), then clicks.</summary>
+    ''' <summary>A click, then the events it posted.</summary>
     Private Shared Sub Click(ByVal b As SimpleButton)
-        b.Focus()
         b.PerformClick()
         Application.DoEvents()
     End Sub
