@@ -136,6 +136,10 @@ Public NotInheritable Class Startup
                 Application.Exit()
                 Return False
             End If
+            ' Any other reason (a bad path, no rights) is reported and stops the start.
+            Dim openError = New clsErrorHandler(ResourceStrings.jw(1331781717), ex)
+            openError.handleError(True)
+            Return False
         Catch ex As Exception
             Dim myForm = New clsErrorHandler(ResourceStrings.jw(1331781717), ex)
             myForm.handleError(True)
@@ -153,14 +157,15 @@ Public NotInheritable Class Startup
         ' DatabaseAndSchema lets XPO create the database and any missing tables. UpdateSchema
         ' covers every persistent class in the assembly that holds articolo, and
         ' CreateObjectTypeRecords adds their type rows.
-        Dim myDataLayer As DevExpress.Xpo.IDataLayer = DevExpress.Xpo.XpoDefault.GetDataLayer(stringConnection, DevExpress.Xpo.DB.AutoCreateOption.DatabaseAndSchema)
-        ' This layer and session are used only for the update; the session is disposed before the
+        ' This layer and session are used only for the update; both are disposed before the
         ' shared layer is built.
+        Using myDataLayer As DevExpress.Xpo.IDataLayer = DevExpress.Xpo.XpoDefault.GetDataLayer(stringConnection, DevExpress.Xpo.DB.AutoCreateOption.DatabaseAndSchema)
         Using myUow As DevExpress.Xpo.Session = New DevExpress.Xpo.Session(myDataLayer)
             Debug.Print("creazione database iniziata")
             myUow.UpdateSchema(GetType(synoTro.dbInventario.articolo).Assembly)
             myUow.CreateObjectTypeRecords()
             Debug.Print("creazione database terminata")
+        End Using
         End Using
     End Sub
 

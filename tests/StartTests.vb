@@ -1,5 +1,6 @@
 Imports System.IO
 Imports DevExpress.Xpo
+Imports norreMexErrorHandler
 Imports synoTro
 
 Public Class StartTests
@@ -24,6 +25,26 @@ Public Class StartTests
                 s.ExecuteNonQuery("SELECT count(*) FROM " & table)
             Next
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ADatabaseThatCannotBeOpenedIsReportedAndTheMainWindowIsNotOpened()
+        Directory.Delete(DataDir, True)
+        Directory.CreateDirectory(Path.Combine(AppPaths.jk(), "inventario.db"))
+        Dim report As String = Nothing, mainShown As Boolean = False
+        Ui.WhenShown(Of ErrorReportForm)(Sub(box)
+                                             report = box.Controls("reportBox").Text
+                                             box.DialogResult = DialogResult.Ignore
+                                         End Sub)
+        Ui.WhenShown(Of frmMain)(Sub(main)
+                                     mainShown = True
+                                     main.Close()
+                                 End Sub)
+
+        Startup.Main()
+
+        Assert.False(mainShown)
+        Assert.StartsWith("1331781717", report)
     End Sub
 
     <Fact>

@@ -28,8 +28,9 @@ End Namespace
 
 Namespace DevExpress.Xpo
 
-    ''' <summary>The storage a Session reads and writes (an open SQLite connection).</summary>
+    ''' <summary>The storage a Session reads and writes (an open SQLite connection); Dispose closes it.</summary>
     Public Interface IDataLayer
+        Inherits IDisposable
     End Interface
 
     Friend NotInheritable Class SqliteDataLayer
@@ -61,6 +62,10 @@ Namespace DevExpress.Xpo
                 cmd.ExecuteNonQuery()
             End Using
             KnownTables.Add(info.ClassType)
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Connection.Dispose()
         End Sub
 
         ''' <summary>Before a class's table is used: created when this layer may create the schema.</summary>
