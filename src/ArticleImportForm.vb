@@ -221,13 +221,13 @@ Public NotInheritable Class ArticleImportForm
                     ' A row with an empty code is skipped and no article is saved for it. The
                     ' check at the top guarantees that the code and description maps both have a
                     ' column.
-                    If String.IsNullOrWhiteSpace(curRow(mapIDArticolo.da.indice).Value.TextValue) Then
+                    If String.IsNullOrWhiteSpace(curRow(mapIDArticolo.da.indice).Value.ToString()) Then
                         Continue For
                     Else
                         ' da.indice is the zero-based column chosen in the lookup, so it picks the
-                        ' matching cell in this row.
-                        newArticolo.idArticolo = curRow(mapIDArticolo.da.indice).Value.TextValue
-                        newArticolo.descrizione = curRow(mapDescrizione.da.indice).Value.TextValue
+                        ' matching cell in this row. A number is taken as it is written, like the headers.
+                        newArticolo.idArticolo = curRow(mapIDArticolo.da.indice).Value.ToString()
+                        newArticolo.descrizione = curRow(mapDescrizione.da.indice).Value.ToString()
                     End If
                 Catch exe As Exception
                     '
@@ -252,8 +252,8 @@ Public NotInheritable Class ArticleImportForm
                 If Not mapBarcode Is Nothing AndAlso Not mapBarcode.da Is Nothing Then
                     Try
                         ' A barcode typed as a number has no text value, so its numeric value is
-                        ' turned into a string instead.
-                        If Not curRow(mapBarcode.da.indice).Value.TextValue Is Nothing Then
+                        ' turned into a string instead. An empty cell leaves the barcode empty.
+                        If Not curRow(mapBarcode.da.indice).Value.IsNumeric Then
                             newArticolo.barcode = curRow(mapBarcode.da.indice).Value.TextValue
                         Else
                             newArticolo.barcode = curRow(mapBarcode.da.indice).Value.NumericValue.ToString()

@@ -106,6 +106,11 @@ Public Class frmImpNuoviArticoli
 
                 End If
             Next
+            ' The transaction opened by hand on a database server is committed, or closing the
+            ' session would roll the import back.
+            If sess.Connection.GetType.Name.ToUpper <> "sqliteconnection".ToUpper Then
+                sess.ExecuteNonQuery("IF @@TRANCOUNT > 0 COMMIT TRANSACTION ;")
+            End If
             '-----------------------------------------------------
         End Using
 

@@ -92,6 +92,31 @@ Public Class ImportTests
         Assert.Contains("Codici a barre importati :39", Ui.Messages(2))
     End Sub
 
+    <Fact>
+    Public Sub NumericCodesAreImportedAndAnEmptyBarcodeCellGivesNoBarcode()
+        Dim file = Path.Combine(DataDir, "numeri.xlsx")
+        Using book As New DevExpress.Spreadsheet.Workbook()
+            Dim cells = {New Object() {"Cod", "Nome", "EAN"}, New Object() {1001.0, "Vite", Nothing}, New Object() {"ART2", "Dado", "EAN2"}}
+            For r = 0 To 2
+                For c = 0 To 2
+                    If cells(r)(c) IsNot Nothing Then book.Worksheets(0).Cells(r, c).SetValue(cells(r)(c))
+                Next
+            Next
+            book.SaveDocument(file)
+        End Using
+        Ui.ChooseFile(file)
+        MapAndImport("Codice", "Cod", "Descrizione", "Nome", "Barcode", "EAN")
+        Ui.Answer(DialogResult.Yes)
+        Ui.WhenShown(Of frmImpNuoviArticoli)(Sub(r) r.OkButton.PerformClick())
+        Ui.Answer(DialogResult.OK)
+
+        ClickOpenFileTile()
+
+        Assert.True(Ui.Done)
+        Assert.Equal({"1001", "ART2"}, Articles().Select(Function(a) a.idArticolo))
+        Assert.Equal("EAN2", Barcodes().Single().codiceABarre)
+    End Sub
+
     <Theory>
     <InlineData("Codice")>
     <InlineData("Descrizione")>

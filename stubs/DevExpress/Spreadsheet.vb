@@ -183,6 +183,13 @@ Namespace DevExpress.Spreadsheet
             End Get
         End Property
 
+        ''' <summary>True for a number or a date, the values NumericValue gives.</summary>
+        Public ReadOnly Property IsNumeric As Boolean
+            Get
+                Return v.IsNumber OrElse v.IsDateTime
+            End Get
+        End Property
+
         Public ReadOnly Property NumericValue As Double
             Get
                 If v.IsNumber Then Return v.GetNumber()
