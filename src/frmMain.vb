@@ -147,11 +147,19 @@ Public Class frmMain
     Private Sub ExportTile_Click(ByVal sender As Object, ByVal e As DevExpress.XtraBars.Docking2010.Views.WindowsUI.TileClickEventArgs) Handles ExportTile.Click
         Using frmOpzioni As New frmOpzioniEsportazione()
             If frmOpzioni.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                If ConfigValues.GetProxyHost() = ResourceStrings.GetString(1331783426) Then
-                    ExportXML(frmOpzioni.fileName)
-                Else
-                    ExportXLSX(frmOpzioni.fileName)
-                End If
+                Try
+                    If ConfigValues.GetProxyHost() = ResourceStrings.GetString(1331783426) Then
+                        ExportXML(frmOpzioni.fileName)
+                    Else
+                        ExportXLSX(frmOpzioni.fileName)
+                    End If
+                Catch ex As Exception
+                    ' A failed export (file not writable, query error) closes the wait form first
+                    ' and is reported.
+                    Startup.GetMainForm().closeWaitForm()
+                    Dim errHandler As New clsErrorHandler("frmMain.ExportTile_Click", ex)
+                    errHandler.handleError(True)
+                End Try
                 ' Both export routines open the wait form and leave it open; it is closed here
                 ' once the export returns.
                 Startup.GetMainForm().closeWaitForm()

@@ -61,6 +61,26 @@ Public Class ExportTests
     End Sub
 
     <Fact>
+    Public Sub AnExportThatFailsIsReportedAndClosesTheWaitForm()
+        StoreReadings()
+        Dim report As String = Nothing
+        Ui.WhenShown(Of frmOpzioniEsportazione)(Sub(f)
+                                                    f.ButtonEditFileName.Text = Path.Combine(DataDir, "manca", "inventario.xlsx")
+                                                    f.btnExport.PerformClick()
+                                                End Sub)
+        Ui.WhenShown(Of norreMexErrorHandler.ErrorReportForm)(Sub(box)
+                                                                  report = box.Controls("reportBox").Text
+                                                                  box.DialogResult = DialogResult.Ignore
+                                                              End Sub)
+
+        ClickTile(main, main.ExportTile)
+
+        Assert.True(Ui.Done)
+        Assert.Contains("DirectoryNotFoundException", report)
+        Assert.Empty(Application.OpenForms.OfType(Of WaitForm1)())
+    End Sub
+
+    <Fact>
     Public Sub XmlEditionExportsTheYexpDocument()
         StoreReadings()
         ConfigValues.SetProxyHost("1331783426")
