@@ -36,10 +36,11 @@ Friend NotInheritable Class Pair(Of T0, T1)
 
     Public Overrides Function GetHashCode() As Integer
         Const HASH_FACTOR As Integer = -1521134295
-        Dim hash As Integer = -793912133
+        ' Worked out in Long; "<< 32 >> 32" keeps the low 32 bits, as an Integer that may wrap.
+        Dim hash As Long = -793912133
         ' A Nothing component contributes 0 to the hash.
-        hash = (hash + If((m_t0 Is Nothing), 0, m_t0.GetHashCode())) * HASH_FACTOR
-        Return hash + If((m_t1 Is Nothing), 0, m_t1.GetHashCode())
+        hash = (hash + If((m_t0 Is Nothing), 0, m_t0.GetHashCode())) * HASH_FACTOR << 32 >> 32
+        Return CInt(hash + If((m_t1 Is Nothing), 0, m_t1.GetHashCode()) << 32 >> 32)
     End Function
 
     Public Overloads Function Equals(ByVal toCompare As Pair(Of T0, T1)) As Boolean Implements IEquatable(Of Pair(Of T0, T1)).Equals

@@ -96,8 +96,9 @@ Public Class frmRicercaArticoli
         Dim pt As Point = ArticlesView.GridControl.PointToClient(Control.MousePosition)
         Dim info As GridHitInfo
         info = ArticlesView.CalcHitInfo(pt)
-        ' Only double-clicks on a row pick an article; headers and empty space are ignored.
-        If info.InRow OrElse info.InRowCell Then
+        ' Only double-clicks on an article's row pick it; headers, empty space, group rows and the
+        ' auto-filter row (no article behind them) are ignored.
+        If (info.InRow OrElse info.InRowCell) AndAlso ArticlesView.GetRow(info.RowHandle) IsNot Nothing Then
             _idArticolo = DirectCast(ArticlesView.GetRow(info.RowHandle), dbInventario.articolo).idArticolo
             _gid = DirectCast(ArticlesView.GetRow(info.RowHandle), dbInventario.articolo).gid
             Me.DialogResult = Windows.Forms.DialogResult.OK
