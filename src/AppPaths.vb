@@ -4,13 +4,13 @@ Imports System.IO
 Friend NotInheritable Class AppPaths
 
     ''' <summary>Cartella dei dati, sotto i dati locali dell'utente.</summary>
-    Friend Shared Function jk() As String
+    Friend Shared Function GetDataFolder() As String
         Return Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "synoTro")
     End Function
 
     ''' <summary>Stringa di connessione XPO del database SQLite nella cartella dei dati.</summary>
-    Friend Shared Function jh() As String
-        Return "XpoProvider=SQLite;Data Source=" & Path.Combine(jk(), "inventario.db")
+    Friend Shared Function GetConnectionString() As String
+        Return "XpoProvider=SQLite;Data Source=" & Path.Combine(GetDataFolder(), "inventario.db")
     End Function
 
 End Class

@@ -90,7 +90,7 @@ Public NotInheritable Class Startup
 
     ''' <summary>Parte piu consistente del processo di avvio (post Splash) comprendente le classiche istruzioni.</summary>
     Private Shared Sub RunClassicStartup()
-        Dim sstr As String = AppPaths.jh()
+        Dim sstr As String = AppPaths.GetConnectionString()
 
         'nota note le configurazioni del DB conviene farlo aprire in automatico se non esiste
         'logica step 1=verificare se esiste il DB (se non esiste lo creo)
@@ -151,8 +151,8 @@ Public NotInheritable Class Startup
     ''' <summary>Gestione effettiva del sistema</summary>
     ''' <param name="stringConnection">Stringa Di connessione</param>
     Private Shared Sub operazioneVerificaCreazione(stringConnection As String)
-        If Not Directory.Exists(AppPaths.jk()) Then
-            Directory.CreateDirectory(AppPaths.jk())
+        If Not Directory.Exists(AppPaths.GetDataFolder()) Then
+            Directory.CreateDirectory(AppPaths.GetDataFolder())
         End If
         ' DatabaseAndSchema lets XPO create the database and any missing tables. UpdateSchema
         ' covers every persistent class in the assembly that holds articolo, and

@@ -18,8 +18,8 @@ Public MustInherit Class ProgramTest
     Protected Sub New()
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", DataDir)
         Registry.CurrentUser.DeleteSubKeyTree(cKey.SYS_SETTINGS, False)
-        GetType(Startup).GetMethod("verificaCreaDB", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {AppPaths.jh()})
-        XpoDefault.DataLayer = XpoDefault.GetDataLayer(AppPaths.jh(), DevExpress.Xpo.DB.AutoCreateOption.None)
+        GetType(Startup).GetMethod("verificaCreaDB", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {AppPaths.GetConnectionString()})
+        XpoDefault.DataLayer = XpoDefault.GetDataLayer(AppPaths.GetConnectionString(), DevExpress.Xpo.DB.AutoCreateOption.None)
         XpoDefault.Session = Nothing
     End Sub
 

@@ -20,7 +20,7 @@ Public Class StartTests
 
         Assert.Equal("Sistema inventariale non licenziato", subtitle)
         Assert.EndsWith(" - data di sistema: " & VersionInfo.GetModifiedDate(), title)
-        Using s As New Session(XpoDefault.GetDataLayer(AppPaths.jh(), DevExpress.Xpo.DB.AutoCreateOption.None))
+        Using s As New Session(XpoDefault.GetDataLayer(AppPaths.GetConnectionString(), DevExpress.Xpo.DB.AutoCreateOption.None))
             For Each table In {"articolo", "barcode", "lettura"}
                 s.ExecuteNonQuery("SELECT count(*) FROM " & table)
             Next
@@ -30,7 +30,7 @@ Public Class StartTests
     <Fact>
     Public Sub ADatabaseThatCannotBeOpenedIsReportedAndTheMainWindowIsNotOpened()
         Directory.Delete(DataDir, True)
-        Directory.CreateDirectory(Path.Combine(AppPaths.jk(), "inventario.db"))
+        Directory.CreateDirectory(Path.Combine(AppPaths.GetDataFolder(), "inventario.db"))
         Dim report As String = Nothing, mainShown As Boolean = False
         Ui.WhenShown(Of ErrorReportForm)(Sub(box)
                                              report = box.Controls("reportBox").Text
