@@ -6,22 +6,22 @@ Friend NotInheritable Class ConfigValues
         Return False
     End Function
 
-    Shared Function GetConnectionLimit() As Integer
+    Shared Function GetFontSize() As Integer
         Return DnsSettingsProvider.GetSettings().getValue("ConnectionLimit", 10, "")
     End Function
 
-    Shared Sub SetConnectionLimit(ByVal Newvalue As Integer)
+    Shared Sub SetFontSize(ByVal Newvalue As Integer)
         ' Clamps to the range 10 to 20 before storing, so 25 is saved as 20.
         If Newvalue < 10 Then Newvalue = 10
         If Newvalue > 20 Then Newvalue = 20
         DnsSettingsProvider.GetSettings().setValue("ConnectionLimit", CStr(Newvalue), "")
     End Sub
 
-    Shared Function GetRetryInterval() As Decimal
+    Shared Function GetTouchScale() As Decimal
         Return DnsSettingsProvider.GetSettings().getValue("RetryInterval", 1.5D, "") '-- ATTENTION: because the user counts from 1 to 10!!!
     End Function
 
-    Shared Sub SetRetryInterval(value As Decimal)
+    Shared Sub SetTouchScale(value As Decimal)
         '-- Setting the correct value range
         If value < 2 Then value = 2
         If value > 10 Then value = 10
@@ -30,11 +30,11 @@ Friend NotInheritable Class ConfigValues
         DnsSettingsProvider.GetSettings().setValue("RetryInterval", CStr(value), "") '-- ATTENTION: because the user counts from 1 to 10!!!
     End Sub
 
-    Shared Function GetProxyHost() As String
+    Shared Function GetEdition() As String
         Return DnsSettingsProvider.GetSettings().getValue("ProxyHost", "EUR", "")
     End Function
 
-    Shared Sub SetProxyHost(NewString As String)
+    Shared Sub SetEdition(NewString As String)
         DnsSettingsProvider.GetSettings().setValue("ProxyHost", NewString, "")
     End Sub
 #End Region

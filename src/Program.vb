@@ -65,8 +65,8 @@ Public NotInheritable Class Startup
 
         ' The first value is the point size for both default fonts, the second is the touch scale
         ' factor.
-        Dim normalFontDimensions As Single = ConfigValues.GetConnectionLimit()
-        Dim scaleFactor As Single = Convert.ToSingle(ConfigValues.GetRetryInterval())
+        Dim normalFontDimensions As Single = ConfigValues.GetFontSize()
+        Dim scaleFactor As Single = Convert.ToSingle(ConfigValues.GetTouchScale())
         DevExpress.XtraEditors.WindowsFormsSettings.DefaultFont = New Drawing.Font(ResourceStrings.jw(1331783037), normalFontDimensions)
         DevExpress.XtraEditors.WindowsFormsSettings.DefaultMenuFont = New Drawing.Font(ResourceStrings.jw(1331783037), normalFontDimensions)
         DevExpress.XtraEditors.WindowsFormsSettings.TouchScaleFactor = scaleFactor

@@ -125,9 +125,9 @@ Public Class frmMain
     End Sub
 
     Private Sub OpenFileTile_Click(ByVal sender As Object, ByVal e As DevExpress.XtraBars.Docking2010.Views.WindowsUI.TileClickEventArgs) Handles OpenFileTile.Click
-        ' The same proxy-host comparison also picks XML over XLSX on export, so both tiles switch
+        ' The same edition comparison also picks XML over XLSX on export, so both tiles switch
         ' together.
-        If ConfigValues.GetProxyHost() = ResourceStrings.GetString(1331783426) Then
+        If ConfigValues.GetEdition() = ResourceStrings.GetString(1331783426) Then
             DataLoader.ImportData()
             Return
         End If
@@ -148,7 +148,7 @@ Public Class frmMain
         Using frmOpzioni As New frmOpzioniEsportazione()
             If frmOpzioni.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Try
-                    If ConfigValues.GetProxyHost() = ResourceStrings.GetString(1331783426) Then
+                    If ConfigValues.GetEdition() = ResourceStrings.GetString(1331783426) Then
                         ExportXML(frmOpzioni.fileName)
                     Else
                         ExportXLSX(frmOpzioni.fileName)

@@ -31,7 +31,7 @@ Public Class frmOpzioniEsportazione
             sfdFileName.AddExtension = True
 
             ' Edition GestioneMagazzino exports CSV; every other edition uses the eio format.
-            If ConfigValues.GetProxyHost() = enuInvFacileVersion.GestioneMagazzino Then
+            If ConfigValues.GetEdition() = enuInvFacileVersion.GestioneMagazzino Then
 
                 sfdFileName.DefaultExt = "csv"
                 sfdFileName.Filter = "file CSV (*.csv)|*.csv"

@@ -83,7 +83,7 @@ Public Class ExportTests
     <Fact>
     Public Sub XmlEditionExportsTheYexpDocument()
         StoreReadings()
-        ConfigValues.SetProxyHost("1331783426")
+        ConfigValues.SetEdition("1331783426")
         Dim file = Path.Combine(DataDir, "inventario.eio")
 
         Export(file)
@@ -101,7 +101,7 @@ Public Class ExportTests
             Dim uno As New articolo(s) With {.idArticolo = "ART1", .descrizione = "Uno"}
             uno.Save()
         End Using
-        ConfigValues.SetProxyHost("1331783426")
+        ConfigValues.SetEdition("1331783426")
         Dim file = Path.Combine(DataDir, "letture.eio")
         Dim yLet = Function(code As String, qta As Integer) New XElement("YLET", New XElement("YLETID", Guid.NewGuid()), New XElement("YLETCOD_ART", code), New XElement("YLETQTA", qta))
         Call New XDocument(New XElement("YEXP", yLet("ART1", 7), yLet("NOPE", 3))).Save(file)
@@ -153,7 +153,7 @@ Public Class ExportTests
     <InlineData("GestioneMagazzino", ".csv")>
     <InlineData("1331783426", ".eio")>
     Public Sub SaveDialogGivesTheEditionsExtension(ByVal edition As String, ByVal extension As String)
-        ConfigValues.SetProxyHost(edition)
+        ConfigValues.SetEdition(edition)
         Dim chosen As Object = Nothing
         Ui.WhenShown(Of frmOpzioniEsportazione)(Sub(f) f.ButtonEditFileName.Controls.OfType(Of DevExpress.XtraEditors.SimpleButton)().Single().PerformClick())
         Ui.ChooseFile(Path.Combine(DataDir, "inventario"))

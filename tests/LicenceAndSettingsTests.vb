@@ -107,21 +107,21 @@ Public Class LicenceAndSettingsTests
         f.LayoutTypeRadio.EditValue = "standard"
         f.CancelButton.PerformClick()
         Assert.True(f.IsDisposed)
-        Assert.Equal(18, ConfigValues.GetConnectionLimit())
+        Assert.Equal(18, ConfigValues.GetFontSize())
         Assert.Equal("bande", frmLetture.tipoLayout)
 
         ' Saved again untouched: the stored scale stays the same.
         ClickHomeTile(main, Function(m) m.tiSoftwareUpdates)
         Application.OpenForms.OfType(Of frmSettings)().Single().SaveButton.PerformClick()
-        Assert.Equal(3.5D, ConfigValues.GetRetryInterval())
+        Assert.Equal(3.5D, ConfigValues.GetTouchScale())
     End Sub
 
     <Fact>
     Public Sub NextStartTakesTheStoredFontSizeAndScale()
         Dim oldFont As Font = WindowsFormsSettings.DefaultFont, oldMenuFont As Font = WindowsFormsSettings.DefaultMenuFont
         Dim oldScale As Single = WindowsFormsSettings.TouchScaleFactor
-        ConfigValues.SetConnectionLimit(25)
-        ConfigValues.SetRetryInterval(30)
+        ConfigValues.SetFontSize(25)
+        ConfigValues.SetTouchScale(30)
         Try
             GetType(Startup).GetMethod("InitSkins", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing)
             DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
