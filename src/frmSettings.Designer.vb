@@ -29,47 +29,47 @@ Partial Class frmSettings
         Me.LayoutTypeRadio = New DevExpress.XtraEditors.RadioGroup()
         Me.SaveButton = New DevExpress.XtraEditors.SimpleButton()
         Me.CancelButton = New DevExpress.XtraEditors.SimpleButton()
-        Me.PrecisionTrackBar = New DevExpress.XtraEditors.TrackBarControl()
+        Me.TouchScaleTrackBar = New DevExpress.XtraEditors.TrackBarControl()
         Me.FontSizeTrackBar = New DevExpress.XtraEditors.TrackBarControl()
         Me.HeaderLabel = New DevExpress.XtraEditors.LabelControl()
         Me.RootGroup = New DevExpress.XtraLayout.LayoutControlGroup()
         Me.HeaderItem = New DevExpress.XtraLayout.LayoutControlItem()
-        Me.SaveButtonItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.CancelButtonItem = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.SaveButtonItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.SpacerItem = New DevExpress.XtraLayout.EmptySpaceItem()
         Me.SettingsGroup = New DevExpress.XtraLayout.LayoutControlGroup()
-        Me.PrecisionItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.FontSizeItem = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.TouchScaleItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.LayoutTypeItem = New DevExpress.XtraLayout.LayoutControlItem()
-        Me.SecondaryRadio = New DevExpress.XtraEditors.RadioGroup()
-        Me.SecondaryRadioItem = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.EditionRadio = New DevExpress.XtraEditors.RadioGroup()
+        Me.EditionItem = New DevExpress.XtraLayout.LayoutControlItem()
         CType(Me.MainLayout, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.MainLayout.SuspendLayout()
         CType(Me.LayoutTypeRadio.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.PrecisionTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.PrecisionTrackBar.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TouchScaleTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TouchScaleTrackBar.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.FontSizeTrackBar, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.FontSizeTrackBar.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.RootGroup, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.HeaderItem, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SaveButtonItem, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.CancelButtonItem, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.SaveButtonItem, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.SpacerItem, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.SettingsGroup, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.PrecisionItem, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.FontSizeItem, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TouchScaleItem, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.LayoutTypeItem, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SecondaryRadio.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.SecondaryRadioItem, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.EditionRadio.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.EditionItem, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'MainLayout
         '
-        Me.MainLayout.Controls.Add(Me.SecondaryRadio)
+        Me.MainLayout.Controls.Add(Me.EditionRadio)
         Me.MainLayout.Controls.Add(Me.LayoutTypeRadio)
         Me.MainLayout.Controls.Add(Me.SaveButton)
         Me.MainLayout.Controls.Add(Me.CancelButton)
-        Me.MainLayout.Controls.Add(Me.PrecisionTrackBar)
+        Me.MainLayout.Controls.Add(Me.TouchScaleTrackBar)
         Me.MainLayout.Controls.Add(Me.FontSizeTrackBar)
         Me.MainLayout.Controls.Add(Me.HeaderLabel)
         Me.MainLayout.Dock = System.Windows.Forms.DockStyle.Fill
@@ -111,20 +111,20 @@ Partial Class frmSettings
         Me.CancelButton.TabIndex = 17
         Me.CancelButton.Text = "Annulla"
         '
-        'PrecisionTrackBar
+        'TouchScaleTrackBar
         '
-        Me.PrecisionTrackBar.EditValue = 2
-        Me.PrecisionTrackBar.Location = New System.Drawing.Point(151, 136)
-        Me.PrecisionTrackBar.Name = "tkbOpacity"
-        Me.PrecisionTrackBar.Properties.LabelAppearance.Options.UseTextOptions = True
-        Me.PrecisionTrackBar.Properties.LabelAppearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
-        Me.PrecisionTrackBar.Properties.LargeChange = 1
-        Me.PrecisionTrackBar.Properties.Minimum = 2
-        Me.PrecisionTrackBar.Properties.ShowValueToolTip = True
-        Me.PrecisionTrackBar.Size = New System.Drawing.Size(515, 45)
-        Me.PrecisionTrackBar.StyleController = Me.MainLayout
-        Me.PrecisionTrackBar.TabIndex = 16
-        Me.PrecisionTrackBar.Value = 2
+        Me.TouchScaleTrackBar.EditValue = 2
+        Me.TouchScaleTrackBar.Location = New System.Drawing.Point(151, 136)
+        Me.TouchScaleTrackBar.Name = "tkbOpacity"
+        Me.TouchScaleTrackBar.Properties.LabelAppearance.Options.UseTextOptions = True
+        Me.TouchScaleTrackBar.Properties.LabelAppearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
+        Me.TouchScaleTrackBar.Properties.LargeChange = 1
+        Me.TouchScaleTrackBar.Properties.Minimum = 2
+        Me.TouchScaleTrackBar.Properties.ShowValueToolTip = True
+        Me.TouchScaleTrackBar.Size = New System.Drawing.Size(515, 45)
+        Me.TouchScaleTrackBar.StyleController = Me.MainLayout
+        Me.TouchScaleTrackBar.TabIndex = 16
+        Me.TouchScaleTrackBar.Value = 2
         '
         'FontSizeTrackBar
         '
@@ -179,7 +179,7 @@ Partial Class frmSettings
         Me.RootGroup.CustomizationFormText = "LayoutControlGroup1"
         Me.RootGroup.EnableIndentsWithoutBorders = DevExpress.Utils.DefaultBoolean.[True]
         Me.RootGroup.GroupBordersVisible = False
-        Me.RootGroup.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.HeaderItem, Me.SaveButtonItem, Me.CancelButtonItem, Me.SpacerItem, Me.SettingsGroup, Me.LayoutTypeItem, Me.SecondaryRadioItem})
+        Me.RootGroup.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.HeaderItem, Me.CancelButtonItem, Me.SaveButtonItem, Me.SpacerItem, Me.SettingsGroup, Me.LayoutTypeItem, Me.EditionItem})
         Me.RootGroup.Location = New System.Drawing.Point(0, 0)
         Me.RootGroup.Name = "LayoutControlGroup1"
         Me.RootGroup.Size = New System.Drawing.Size(690, 353)
@@ -198,29 +198,29 @@ Partial Class frmSettings
         Me.HeaderItem.TextToControlDistance = 0
         Me.HeaderItem.TextVisible = False
         '
-        'SaveButtonItem
-        '
-        Me.SaveButtonItem.Control = Me.CancelButton
-        Me.SaveButtonItem.CustomizationFormText = "LayoutControlItem7"
-        Me.SaveButtonItem.Location = New System.Drawing.Point(0, 291)
-        Me.SaveButtonItem.Name = "LayoutControlItem7"
-        Me.SaveButtonItem.Size = New System.Drawing.Size(335, 42)
-        Me.SaveButtonItem.Text = "LayoutControlItem7"
-        Me.SaveButtonItem.TextSize = New System.Drawing.Size(0, 0)
-        Me.SaveButtonItem.TextToControlDistance = 0
-        Me.SaveButtonItem.TextVisible = False
-        '
         'CancelButtonItem
         '
-        Me.CancelButtonItem.Control = Me.SaveButton
-        Me.CancelButtonItem.CustomizationFormText = "LayoutControlItem8"
-        Me.CancelButtonItem.Location = New System.Drawing.Point(335, 291)
-        Me.CancelButtonItem.Name = "LayoutControlItem8"
+        Me.CancelButtonItem.Control = Me.CancelButton
+        Me.CancelButtonItem.CustomizationFormText = "LayoutControlItem7"
+        Me.CancelButtonItem.Location = New System.Drawing.Point(0, 291)
+        Me.CancelButtonItem.Name = "LayoutControlItem7"
         Me.CancelButtonItem.Size = New System.Drawing.Size(335, 42)
-        Me.CancelButtonItem.Text = "LayoutControlItem8"
+        Me.CancelButtonItem.Text = "LayoutControlItem7"
         Me.CancelButtonItem.TextSize = New System.Drawing.Size(0, 0)
         Me.CancelButtonItem.TextToControlDistance = 0
         Me.CancelButtonItem.TextVisible = False
+        '
+        'SaveButtonItem
+        '
+        Me.SaveButtonItem.Control = Me.SaveButton
+        Me.SaveButtonItem.CustomizationFormText = "LayoutControlItem8"
+        Me.SaveButtonItem.Location = New System.Drawing.Point(335, 291)
+        Me.SaveButtonItem.Name = "LayoutControlItem8"
+        Me.SaveButtonItem.Size = New System.Drawing.Size(335, 42)
+        Me.SaveButtonItem.Text = "LayoutControlItem8"
+        Me.SaveButtonItem.TextSize = New System.Drawing.Size(0, 0)
+        Me.SaveButtonItem.TextToControlDistance = 0
+        Me.SaveButtonItem.TextVisible = False
         '
         'SpacerItem
         '
@@ -235,31 +235,31 @@ Partial Class frmSettings
         'SettingsGroup
         '
         Me.SettingsGroup.CustomizationFormText = "Aspetto"
-        Me.SettingsGroup.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.PrecisionItem, Me.FontSizeItem})
+        Me.SettingsGroup.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.FontSizeItem, Me.TouchScaleItem})
         Me.SettingsGroup.Location = New System.Drawing.Point(0, 44)
         Me.SettingsGroup.Name = "LayoutControlGroup2"
         Me.SettingsGroup.Size = New System.Drawing.Size(670, 141)
         Me.SettingsGroup.Text = "Aspetto"
         '
-        'PrecisionItem
-        '
-        Me.PrecisionItem.Control = Me.FontSizeTrackBar
-        Me.PrecisionItem.CustomizationFormText = "Dimensione Font"
-        Me.PrecisionItem.Location = New System.Drawing.Point(0, 0)
-        Me.PrecisionItem.Name = "LayoutControlItem1"
-        Me.PrecisionItem.Size = New System.Drawing.Size(646, 49)
-        Me.PrecisionItem.Text = "Dimensione Font"
-        Me.PrecisionItem.TextSize = New System.Drawing.Size(124, 13)
-        '
         'FontSizeItem
         '
-        Me.FontSizeItem.Control = Me.PrecisionTrackBar
-        Me.FontSizeItem.CustomizationFormText = "Opacità"
-        Me.FontSizeItem.Location = New System.Drawing.Point(0, 49)
-        Me.FontSizeItem.Name = "LayoutControlItem2"
+        Me.FontSizeItem.Control = Me.FontSizeTrackBar
+        Me.FontSizeItem.CustomizationFormText = "Dimensione Font"
+        Me.FontSizeItem.Location = New System.Drawing.Point(0, 0)
+        Me.FontSizeItem.Name = "LayoutControlItem1"
         Me.FontSizeItem.Size = New System.Drawing.Size(646, 49)
-        Me.FontSizeItem.Text = "Opacità"
+        Me.FontSizeItem.Text = "Dimensione Font"
         Me.FontSizeItem.TextSize = New System.Drawing.Size(124, 13)
+        '
+        'TouchScaleItem
+        '
+        Me.TouchScaleItem.Control = Me.TouchScaleTrackBar
+        Me.TouchScaleItem.CustomizationFormText = "Opacità"
+        Me.TouchScaleItem.Location = New System.Drawing.Point(0, 49)
+        Me.TouchScaleItem.Name = "LayoutControlItem2"
+        Me.TouchScaleItem.Size = New System.Drawing.Size(646, 49)
+        Me.TouchScaleItem.Text = "Opacità"
+        Me.TouchScaleItem.TextSize = New System.Drawing.Size(124, 13)
         '
         'LayoutTypeItem
         '
@@ -271,26 +271,26 @@ Partial Class frmSettings
         Me.LayoutTypeItem.Text = "Layout Griglia *"
         Me.LayoutTypeItem.TextSize = New System.Drawing.Size(124, 13)
         '
-        'SecondaryRadio
+        'EditionRadio
         '
-        Me.SecondaryRadio.EditValue = "hide"
-        Me.SecondaryRadio.Location = New System.Drawing.Point(139, 235)
-        Me.SecondaryRadio.Name = "rgLayoutLettura"
-        Me.SecondaryRadio.Properties.Columns = 2
-        Me.SecondaryRadio.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem("hide", "Standard"), New DevExpress.XtraEditors.Controls.RadioGroupItem("display", "Ottimizzato")})
-        Me.SecondaryRadio.Size = New System.Drawing.Size(539, 30)
-        Me.SecondaryRadio.StyleController = Me.MainLayout
-        Me.SecondaryRadio.TabIndex = 20
+        Me.EditionRadio.EditValue = "hide"
+        Me.EditionRadio.Location = New System.Drawing.Point(139, 235)
+        Me.EditionRadio.Name = "rgLayoutLettura"
+        Me.EditionRadio.Properties.Columns = 2
+        Me.EditionRadio.Properties.Items.AddRange(New DevExpress.XtraEditors.Controls.RadioGroupItem() {New DevExpress.XtraEditors.Controls.RadioGroupItem("hide", "Standard"), New DevExpress.XtraEditors.Controls.RadioGroupItem("display", "Ottimizzato")})
+        Me.EditionRadio.Size = New System.Drawing.Size(539, 30)
+        Me.EditionRadio.StyleController = Me.MainLayout
+        Me.EditionRadio.TabIndex = 20
         '
-        'SecondaryRadioItem
+        'EditionItem
         '
-        Me.SecondaryRadioItem.Control = Me.SecondaryRadio
-        Me.SecondaryRadioItem.CustomizationFormText = "Tipo Layout Lettura *"
-        Me.SecondaryRadioItem.Location = New System.Drawing.Point(0, 223)
-        Me.SecondaryRadioItem.Name = "LayoutControlItem4"
-        Me.SecondaryRadioItem.Size = New System.Drawing.Size(670, 34)
-        Me.SecondaryRadioItem.Text = "Tipo Layout Lettura *"
-        Me.SecondaryRadioItem.TextSize = New System.Drawing.Size(124, 13)
+        Me.EditionItem.Control = Me.EditionRadio
+        Me.EditionItem.CustomizationFormText = "Tipo Layout Lettura *"
+        Me.EditionItem.Location = New System.Drawing.Point(0, 223)
+        Me.EditionItem.Name = "LayoutControlItem4"
+        Me.EditionItem.Size = New System.Drawing.Size(670, 34)
+        Me.EditionItem.Text = "Tipo Layout Lettura *"
+        Me.EditionItem.TextSize = New System.Drawing.Size(124, 13)
         '
         'frmSettings
         '
@@ -304,21 +304,21 @@ Partial Class frmSettings
         CType(Me.MainLayout, System.ComponentModel.ISupportInitialize).EndInit()
         Me.MainLayout.ResumeLayout(False)
         CType(Me.LayoutTypeRadio.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.PrecisionTrackBar.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.PrecisionTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TouchScaleTrackBar.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TouchScaleTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.FontSizeTrackBar.Properties, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.FontSizeTrackBar, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.RootGroup, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.HeaderItem, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SaveButtonItem, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.CancelButtonItem, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.SaveButtonItem, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.SpacerItem, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.SettingsGroup, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.PrecisionItem, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.FontSizeItem, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TouchScaleItem, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.LayoutTypeItem, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SecondaryRadio.Properties, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.SecondaryRadioItem, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.EditionRadio.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.EditionItem, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
     End Sub
@@ -326,19 +326,19 @@ Partial Class frmSettings
     Friend WithEvents MainLayout As DevExpress.XtraLayout.LayoutControl
     Friend WithEvents RootGroup As DevExpress.XtraLayout.LayoutControlGroup
     Friend WithEvents FontSizeTrackBar As DevExpress.XtraEditors.TrackBarControl
-    Friend WithEvents PrecisionTrackBar As DevExpress.XtraEditors.TrackBarControl
+    Friend WithEvents TouchScaleTrackBar As DevExpress.XtraEditors.TrackBarControl
     Friend WithEvents HeaderLabel As DevExpress.XtraEditors.LabelControl
     Friend WithEvents HeaderItem As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents TouchScaleItem As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents FontSizeItem As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents PrecisionItem As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutTypeRadio As DevExpress.XtraEditors.RadioGroup
     Friend WithEvents SaveButton As DevExpress.XtraEditors.SimpleButton
     Friend Shadows WithEvents CancelButton As DevExpress.XtraEditors.SimpleButton
-    Friend WithEvents SaveButtonItem As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents CancelButtonItem As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents SaveButtonItem As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents SpacerItem As DevExpress.XtraLayout.EmptySpaceItem
     Friend WithEvents SettingsGroup As DevExpress.XtraLayout.LayoutControlGroup
     Friend WithEvents LayoutTypeItem As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents SecondaryRadio As DevExpress.XtraEditors.RadioGroup
-    Friend WithEvents SecondaryRadioItem As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents EditionRadio As DevExpress.XtraEditors.RadioGroup
+    Friend WithEvents EditionItem As DevExpress.XtraLayout.LayoutControlItem
 End Class

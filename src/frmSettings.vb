@@ -3,7 +3,7 @@ Public Class frmSettings
     Private Sub frmSettings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Call GetSettingsInterfaccia()
         LayoutTypeRadio.EditValue = frmLetture.tipoLayout
-        SecondaryRadio.EditValue = ConfigValues.GetEdition()
+        EditionRadio.EditValue = ConfigValues.GetEdition()
     End Sub
 
     Private Sub btnSalva_Click(sender As Object, e As EventArgs) Handles SaveButton.Click
@@ -11,7 +11,7 @@ Public Class frmSettings
         ' Stores "standard" or "bande", the item values of the grid layout radio group.
         frmLetture.tipoLayout = CStr(LayoutTypeRadio.EditValue)
         ' Stores the item value, "hide" or "display", not the caption shown to the user.
-        ConfigValues.SetEdition(CStr(SecondaryRadio.EditValue))
+        ConfigValues.SetEdition(CStr(EditionRadio.EditValue))
         Me.Close()
     End Sub
 
@@ -21,12 +21,12 @@ Public Class frmSettings
     End Sub
     Private Sub GetSettingsInterfaccia()
         FontSizeTrackBar.EditValue = ConfigValues.GetFontSize()
-        PrecisionTrackBar.EditValue = ConfigValues.GetTouchScale() * 2
+        TouchScaleTrackBar.EditValue = ConfigValues.GetTouchScale() * 2
     End Sub
 
     Private Sub SetSettingsInterfaccia()
         ConfigValues.SetFontSize(CInt(FontSizeTrackBar.EditValue))
-        ConfigValues.SetTouchScale(CDec(PrecisionTrackBar.EditValue))
+        ConfigValues.SetTouchScale(CDec(TouchScaleTrackBar.EditValue))
     End Sub
 
 End Class

@@ -84,9 +84,9 @@ Public Class LicenceAndSettingsTests
         ClickHomeTile(main, Function(m) m.tiSoftwareUpdates)
         Dim f As frmSettings = Application.OpenForms.OfType(Of frmSettings)().Single()
         f.FontSizeTrackBar.EditValue = 25
-        f.PrecisionTrackBar.EditValue = 7
+        f.TouchScaleTrackBar.EditValue = 7
         f.LayoutTypeRadio.EditValue = "bande"
-        f.SecondaryRadio.EditValue = "display"
+        f.EditionRadio.EditValue = "display"
         f.SaveButton.PerformClick()
 
         Assert.True(f.IsDisposed)
@@ -100,8 +100,8 @@ Public Class LicenceAndSettingsTests
         ' Shown again on the user's scale: the stored 3.5 is shown as 7.
         ClickHomeTile(main, Function(m) m.tiSoftwareUpdates)
         f = Application.OpenForms.OfType(Of frmSettings)().Single()
-        Assert.Equal({18, 7}, {CInt(f.FontSizeTrackBar.EditValue), CInt(f.PrecisionTrackBar.EditValue)})
-        Assert.Equal({"bande", "display"}, {CStr(f.LayoutTypeRadio.EditValue), CStr(f.SecondaryRadio.EditValue)})
+        Assert.Equal({18, 7}, {CInt(f.FontSizeTrackBar.EditValue), CInt(f.TouchScaleTrackBar.EditValue)})
+        Assert.Equal({"bande", "display"}, {CStr(f.LayoutTypeRadio.EditValue), CStr(f.EditionRadio.EditValue)})
 
         f.FontSizeTrackBar.EditValue = 12
         f.LayoutTypeRadio.EditValue = "standard"
