@@ -30,7 +30,7 @@ Partial Class TileMenuControl
 		Me.TileGroup2 = New DevExpress.XtraEditors.TileGroup()
 		Me.tiAziende = New DevExpress.XtraEditors.TileItem()
 		Me.tiUtenti = New DevExpress.XtraEditors.TileItem()
-		Me.TileItem46 = New DevExpress.XtraEditors.TileItem()
+		Me.tiDbaseUpdates = New DevExpress.XtraEditors.TileItem()
 		Me.layMain = New DevExpress.XtraLayout.LayoutControl()
 		Me.layMainGroup = New DevExpress.XtraLayout.LayoutControlGroup()
 		Me.lciMain = New DevExpress.XtraLayout.LayoutControlItem()
@@ -56,7 +56,7 @@ Partial Class TileMenuControl
 		'
 		Me.TileGroup2.Items.Add(Me.tiAziende)
 		Me.TileGroup2.Items.Add(Me.tiUtenti)
-		Me.TileGroup2.Items.Add(Me.TileItem46)
+		Me.TileGroup2.Items.Add(Me.tiDbaseUpdates)
 		Me.TileGroup2.Items.Add(Me.tiSoftwareUpdates)
 		Me.TileGroup2.Name = "TileGroup2"
 		'
@@ -64,40 +64,40 @@ Partial Class TileMenuControl
 		'
 		TileItemElement1.Text = "Aziende"
 		TileItemElement2.ImageOptions.Image = ImageResources.AzHome32
-		TileItemElement2.ImageOptions.ImageAlignment = CType(6, DevExpress.XtraEditors.TileItemContentAlignment)
-		TileItemElement2.ImageOptions.ImageScaleMode = CType(5, DevExpress.XtraEditors.TileItemImageScaleMode)
+		TileItemElement2.ImageOptions.ImageAlignment = DevExpress.XtraEditors.TileItemContentAlignment.MiddleRight
+		TileItemElement2.ImageOptions.ImageScaleMode = DevExpress.XtraEditors.TileItemImageScaleMode.ZoomInside
 		TileItemElement2.Text = String.Empty
 		Me.tiAziende.Elements.Add(TileItemElement1)
 		Me.tiAziende.Elements.Add(TileItemElement2)
 		Me.tiAziende.Id = 1
-		Me.tiAziende.ItemSize = CType(3, DevExpress.XtraEditors.TileItemSize)
+		Me.tiAziende.ItemSize = DevExpress.XtraEditors.TileItemSize.Wide
 		Me.tiAziende.Name = "tiAziende"
 		'
 		'tiUtenti
 		'
 		TileItemElement3.Text = "Utenti"
 		TileItemElement4.ImageOptions.Image = ImageResources.User32
-		TileItemElement4.ImageOptions.ImageAlignment = CType(6, DevExpress.XtraEditors.TileItemContentAlignment)
-		TileItemElement4.ImageOptions.ImageScaleMode = CType(5, DevExpress.XtraEditors.TileItemImageScaleMode)
+		TileItemElement4.ImageOptions.ImageAlignment = DevExpress.XtraEditors.TileItemContentAlignment.MiddleRight
+		TileItemElement4.ImageOptions.ImageScaleMode = DevExpress.XtraEditors.TileItemImageScaleMode.ZoomInside
 		TileItemElement4.Text = String.Empty
 		Me.tiUtenti.Elements.Add(TileItemElement3)
 		Me.tiUtenti.Elements.Add(TileItemElement4)
 		Me.tiUtenti.Id = 0
-		Me.tiUtenti.ItemSize = CType(3, DevExpress.XtraEditors.TileItemSize)
+		Me.tiUtenti.ItemSize = DevExpress.XtraEditors.TileItemSize.Wide
 		Me.tiUtenti.Name = "tiUtenti"
 		'
-		'TileItem46
+		'tiDbaseUpdates
 		'
 		TileItemElement5.Text = "DbaseUpdates"
 		TileItemElement6.ImageOptions.Image = ImageResources.DBUpdate32
-		TileItemElement6.ImageOptions.ImageAlignment = CType(6, DevExpress.XtraEditors.TileItemContentAlignment)
-		TileItemElement6.ImageOptions.ImageScaleMode = CType(1, DevExpress.XtraEditors.TileItemImageScaleMode)
+		TileItemElement6.ImageOptions.ImageAlignment = DevExpress.XtraEditors.TileItemContentAlignment.MiddleRight
+		TileItemElement6.ImageOptions.ImageScaleMode = DevExpress.XtraEditors.TileItemImageScaleMode.NoScale
 		TileItemElement6.Text = String.Empty
-		Me.TileItem46.Elements.Add(TileItemElement5)
-		Me.TileItem46.Elements.Add(TileItemElement6)
-		Me.TileItem46.Id = 2
-		Me.TileItem46.ItemSize = CType(3, DevExpress.XtraEditors.TileItemSize)
-		Me.TileItem46.Name = "TileItem46"
+		Me.tiDbaseUpdates.Elements.Add(TileItemElement5)
+		Me.tiDbaseUpdates.Elements.Add(TileItemElement6)
+		Me.tiDbaseUpdates.Id = 2
+		Me.tiDbaseUpdates.ItemSize = DevExpress.XtraEditors.TileItemSize.Wide
+		Me.tiDbaseUpdates.Name = "tiDbaseUpdates"
 		'
 		'layMain
 		'
@@ -133,12 +133,12 @@ Partial Class TileMenuControl
 		'tiSoftwareUpdates
 		'
 		TileItemElement7.ImageOptions.Image = ImageResources.SoftwareUpdate32
-		TileItemElement7.ImageOptions.ImageAlignment = CType(6, DevExpress.XtraEditors.TileItemContentAlignment)
-		TileItemElement7.ImageOptions.ImageScaleMode = CType(5, DevExpress.XtraEditors.TileItemImageScaleMode)
+		TileItemElement7.ImageOptions.ImageAlignment = DevExpress.XtraEditors.TileItemContentAlignment.MiddleRight
+		TileItemElement7.ImageOptions.ImageScaleMode = DevExpress.XtraEditors.TileItemImageScaleMode.ZoomInside
 		TileItemElement7.Text = "Software Updates"
 		Me.tiSoftwareUpdates.Elements.Add(TileItemElement7)
 		Me.tiSoftwareUpdates.Id = 3
-		Me.tiSoftwareUpdates.ItemSize = CType(3, DevExpress.XtraEditors.TileItemSize)
+		Me.tiSoftwareUpdates.ItemSize = DevExpress.XtraEditors.TileItemSize.Wide
 		Me.tiSoftwareUpdates.Name = "tiSoftwareUpdates"
 		'
 		'gbGestioneSistema
@@ -159,7 +159,7 @@ Partial Class TileMenuControl
 	Friend WithEvents TileGroup2 As DevExpress.XtraEditors.TileGroup
 	Friend WithEvents tiAziende As DevExpress.XtraEditors.TileItem
 	Friend WithEvents tiUtenti As DevExpress.XtraEditors.TileItem
-	Friend WithEvents TileItem46 As DevExpress.XtraEditors.TileItem
+	Friend WithEvents tiDbaseUpdates As DevExpress.XtraEditors.TileItem
 	Friend WithEvents layMain As DevExpress.XtraLayout.LayoutControl
 	Friend WithEvents layMainGroup As DevExpress.XtraLayout.LayoutControlGroup
 	Friend WithEvents lciMain As DevExpress.XtraLayout.LayoutControlItem

@@ -8,16 +8,13 @@ Public NotInheritable Class TileMenuControl
 		' below.
 		Me.InitializeComponent()
 	End Sub
-	Private Sub TtiUtenti_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles tiUtenti.ItemClick
+	Private Sub TileItemUtenti_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles tiUtenti.ItemClick
 		Startup.GetMainForm().View.ActivateContainer(Startup.GetMainForm().ReadingsPage)
 	End Sub
 	Private Sub TileItemAziende_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles tiAziende.ItemClick
 		Startup.GetMainForm().View.ActivateContainer(Startup.GetMainForm().MainTileContainer)
 	End Sub
-	''' <summary>
-	''' Bound to TileItem46, the DbaseUpdates tile, by its Handles clause, not by the method name.
-	''' </summary>
-	Private Sub TileItem60_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles TileItem46.ItemClick
+	Private Sub TileItemDbaseUpdates_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles tiDbaseUpdates.ItemClick
 		Startup.GetMainForm().openChildForm("frmLetture")
 	End Sub
 	Private Sub TileItemSoftwareUpdates_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles tiSoftwareUpdates.ItemClick

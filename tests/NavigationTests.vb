@@ -65,8 +65,8 @@ Public Class NavigationTests
 
     <Fact>
     Public Sub ChildFormTilesOpenEachFormOnceAndFreeTheSlotOnClose()
-        Click("TileItem46")
-        Click("TileItem46")
+        Click("tiDbaseUpdates")
+        Click("tiDbaseUpdates")
         Click("tiSoftwareUpdates")
         Assert.Single(Application.OpenForms.OfType(Of frmLetture)())
         Assert.Single(Application.OpenForms.OfType(Of frmSettings)())
@@ -74,7 +74,7 @@ Public Class NavigationTests
         Application.OpenForms.OfType(Of frmLetture)().Single().Close()
         Application.DoEvents()
         Assert.Empty(Application.OpenForms.OfType(Of frmLetture)())
-        Click("TileItem46")
+        Click("tiDbaseUpdates")
         Assert.Single(Application.OpenForms.OfType(Of frmLetture)())
     End Sub
 

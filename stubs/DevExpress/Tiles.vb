@@ -12,6 +12,8 @@ Namespace DevExpress.XtraEditors
     End Enum
 
     Public Enum TileItemImageScaleMode
+        ''' <summary>Drawn at its own size.</summary>
+        NoScale = 1
         ''' <summary>Scaled, keeping its proportions, to fit inside the tile.</summary>
         ZoomInside = 5
     End Enum
