@@ -18,9 +18,9 @@ Public NotInheritable Class NumericKeypad
         KeyR4C4.Text = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
     End Sub
 
-    Public Sub New(ByVal defaultState As Boolean)
+    Public Sub New(ByVal capsMode As Boolean)
         Me.New()
-        If defaultState Then
+        If capsMode Then
             KeyR1C4.Image = Nothing
             KeyR1C4.Text = "Caps"
         End If
@@ -154,14 +154,14 @@ Public NotInheritable Class NumericKeypad
         End If
     End Sub
 
-    Public Function IsDefaultValue() As Boolean
+    Public Function IsCapsMode() As Boolean
         ' The mode lives only in this button's text, so any other code that writes "Caps" here
         ' switches it.
         Return KeyR1C4.Text = "Caps"
     End Function
 
-    Public Sub SetDefaultState(ByVal sw As Boolean)
-        If sw Then
+    Public Sub SetCapsMode(ByVal capsMode As Boolean)
+        If capsMode Then
             KeyR1C4.Text = "Caps"
             KeyR1C4.Image = Nothing
         Else

@@ -25,7 +25,7 @@ Partial Class frmLetture
         Me.FilterButton = New DevExpress.XtraEditors.SimpleButton()
         Me.DeleteButton = New DevExpress.XtraEditors.SimpleButton()
         Me.CancelButton = New DevExpress.XtraEditors.SimpleButton()
-        Me.Scanner = New NumericKeypad()
+        Me.Keypad = New NumericKeypad()
         Me.CloseButton = New DevExpress.XtraEditors.SimpleButton()
         Me.ReadingsGrid = New DevExpress.XtraGrid.GridControl()
         Me.ReadingList = New DevExpress.Xpo.XPCollection(Me.components)
@@ -54,7 +54,7 @@ Partial Class frmLetture
         Me.ReadingsGridItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.CloseButtonItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.SpacerItem = New DevExpress.XtraLayout.EmptySpaceItem()
-        Me.ScannerItem = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.KeypadItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.TopSplitter = New DevExpress.XtraLayout.SplitterItem()
         Me.CancelButtonItem = New DevExpress.XtraLayout.LayoutControlItem()
         Me.BottomSplitter = New DevExpress.XtraLayout.SplitterItem()
@@ -81,7 +81,7 @@ Partial Class frmLetture
         CType(Me.ReadingsGridItem, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.CloseButtonItem, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.SpacerItem, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.ScannerItem, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.KeypadItem, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.TopSplitter, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.CancelButtonItem, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.BottomSplitter, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -96,7 +96,7 @@ Partial Class frmLetture
         Me.MainLayout.Controls.Add(Me.FilterButton)
         Me.MainLayout.Controls.Add(Me.DeleteButton)
         Me.MainLayout.Controls.Add(Me.CancelButton)
-        Me.MainLayout.Controls.Add(Me.Scanner)
+        Me.MainLayout.Controls.Add(Me.Keypad)
         Me.MainLayout.Controls.Add(Me.CloseButton)
         Me.MainLayout.Controls.Add(Me.ReadingsGrid)
         Me.MainLayout.Controls.Add(Me.SaveButton)
@@ -154,15 +154,15 @@ Partial Class frmLetture
         Me.CancelButton.TabStop = False
         Me.CancelButton.Text = "Carica da file"
         '
-        'Scanner
+        'Keypad
         '
-        Me.Scanner.CausesValidation = False
-        Me.Scanner.SetDefaultState(False)
-        Me.Scanner.Location = New System.Drawing.Point(12, 136)
-        Me.Scanner.Name = "SimpleButton4"
-        Me.Scanner.Size = New System.Drawing.Size(608, 466)
-        Me.Scanner.TabIndex = 12
-        Me.Scanner.TabStop = False
+        Me.Keypad.CausesValidation = False
+        Me.Keypad.SetCapsMode(False)
+        Me.Keypad.Location = New System.Drawing.Point(12, 136)
+        Me.Keypad.Name = "SimpleButton4"
+        Me.Keypad.Size = New System.Drawing.Size(608, 466)
+        Me.Keypad.TabIndex = 12
+        Me.Keypad.TabStop = False
         '
         'CloseButton
         '
@@ -342,7 +342,7 @@ Partial Class frmLetture
         Me.RootGroup.CustomizationFormText = "Root"
         Me.RootGroup.EnableIndentsWithoutBorders = DevExpress.Utils.DefaultBoolean.[True]
         Me.RootGroup.GroupBordersVisible = False
-        Me.RootGroup.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.SearchItem, Me.ArticleItem, Me.QuantityItem, Me.SaveButtonItem, Me.ReadingsGridItem, Me.CloseButtonItem, Me.SpacerItem, Me.ScannerItem, Me.TopSplitter, Me.CancelButtonItem, Me.BottomSplitter, Me.DeleteButtonItem, Me.FilterButtonItem, Me.SearchButtonItem})
+        Me.RootGroup.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.SearchItem, Me.ArticleItem, Me.QuantityItem, Me.SaveButtonItem, Me.ReadingsGridItem, Me.CloseButtonItem, Me.SpacerItem, Me.KeypadItem, Me.TopSplitter, Me.CancelButtonItem, Me.BottomSplitter, Me.DeleteButtonItem, Me.FilterButtonItem, Me.SearchButtonItem})
         Me.RootGroup.Name = "Root"
         Me.RootGroup.Size = New System.Drawing.Size(632, 845)
         Me.RootGroup.TextVisible = False
@@ -419,15 +419,15 @@ Partial Class frmLetture
         Me.SpacerItem.Size = New System.Drawing.Size(133, 40)
         Me.SpacerItem.TextSize = New System.Drawing.Size(0, 0)
         '
-        'ScannerItem
+        'KeypadItem
         '
-        Me.ScannerItem.Control = Me.Scanner
-        Me.ScannerItem.CustomizationFormText = "btnSave"
-        Me.ScannerItem.Location = New System.Drawing.Point(0, 124)
-        Me.ScannerItem.Name = "btnSave"
-        Me.ScannerItem.Size = New System.Drawing.Size(612, 470)
-        Me.ScannerItem.TextSize = New System.Drawing.Size(0, 0)
-        Me.ScannerItem.TextVisible = False
+        Me.KeypadItem.Control = Me.Keypad
+        Me.KeypadItem.CustomizationFormText = "btnSave"
+        Me.KeypadItem.Location = New System.Drawing.Point(0, 124)
+        Me.KeypadItem.Name = "btnSave"
+        Me.KeypadItem.Size = New System.Drawing.Size(612, 470)
+        Me.KeypadItem.TextSize = New System.Drawing.Size(0, 0)
+        Me.KeypadItem.TextVisible = False
         '
         'TopSplitter
         '
@@ -517,7 +517,7 @@ Partial Class frmLetture
         CType(Me.ReadingsGridItem, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.CloseButtonItem, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.SpacerItem, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.ScannerItem, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.KeypadItem, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.TopSplitter, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.CancelButtonItem, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BottomSplitter, System.ComponentModel.ISupportInitialize).EndInit()
@@ -550,8 +550,8 @@ Partial Class frmLetture
     Friend WithEvents CloseButton As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents CloseButtonItem As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents SpacerItem As DevExpress.XtraLayout.EmptySpaceItem
-    Friend WithEvents Scanner As NumericKeypad
-    Friend WithEvents ScannerItem As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents Keypad As NumericKeypad
+    Friend WithEvents KeypadItem As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents TopSplitter As DevExpress.XtraLayout.SplitterItem
     Friend WithEvents CancelButton As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents CancelButtonItem As DevExpress.XtraLayout.LayoutControlItem

@@ -123,17 +123,17 @@ Public Class frmLetture
         End If
     End Sub
 
-    Private Sub Scanner_KeyPressed(key As String) Handles Scanner.KeyPressed
+    Private Sub Keypad_KeyPressed(key As String) Handles Keypad.KeyPressed
         NumericKeypad.InsertKey(MainLayout, key)
     End Sub
 
-    Private Sub Scanner_ActionRequested() Handles Scanner.ActionRequested
+    Private Sub Keypad_ActionRequested() Handles Keypad.ActionRequested
         ' The keypad action goes through the Save button, so it runs the same checks.
         SaveButton.PerformClick()
     End Sub
 
-    Private Sub Scanner_ResetRequested() Handles Scanner.ResetRequested
-        Scanner.ResetActiveEdit(MainLayout)
+    Private Sub Keypad_ResetRequested() Handles Keypad.ResetRequested
+        Keypad.ResetActiveEdit(MainLayout)
     End Sub
 
     Private Sub DeleteButton_Click(sender As Object, e As EventArgs) Handles DeleteButton.Click

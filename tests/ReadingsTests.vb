@@ -65,7 +65,7 @@ Public Class ReadingsTests
 
     ''' <summary>Presses the keypad key showing that text.</summary>
     Private Shared Sub Press(ByVal f As frmLetture, ByVal text As String)
-        AllControls(f.Scanner).OfType(Of SimpleButton)().First(Function(k) k.Text = text).PerformClick()
+        AllControls(f.Keypad).OfType(Of SimpleButton)().First(Function(k) k.Text = text).PerformClick()
     End Sub
 
     ''' <summary>A key pressed in a text editor (its inner box raises it, the editor passes it on).</summary>
@@ -186,18 +186,18 @@ Public Class ReadingsTests
         Press(f, "1")
         Press(f, "4")
         Assert.Equal("14", f.QuantityEdit.Text)   ' the selected "1" was typed over
-        f.Scanner.KeyR1C4.PerformClick()           ' reset
+        f.Keypad.KeyR1C4.PerformClick()           ' reset
         Assert.Equal("", f.QuantityEdit.Text)
         Press(f, "7")
         Press(f, "00")
-        f.Scanner.KeyR2C4.PerformClick()           ' action: saves
+        f.Keypad.KeyR2C4.PerformClick()           ' action: saves
         Dim saved = StoredReadings().Single()
         Assert.Equal(700, saved.qta)
         Assert.Equal("DADO", saved.idArticolo.idArticolo)
 
         ' A code typed but not left: the action key looks it up first, as a click on Save does.
         f.SearchEdit.Text = "art2"
-        f.Scanner.KeyR2C4.PerformClick()
+        f.Keypad.KeyR2C4.PerformClick()
         Assert.Equal("ART2", StoredReadings().OrderBy(Function(r) r.dataCreazione).Last().idArticolo.idArticolo)
     End Sub
 
@@ -274,14 +274,14 @@ Public Class ReadingsTests
         frmLetture.tipoLayout = cstLayoutFisso
         Dim bande = Open()
         Assert.Equal(New Drawing.Size(960, 700), bande.Size)
-        Assert.Equal(New Drawing.Point(520, 0), bande.ScannerItem.Location)
-        Assert.True(bande.Scanner.Left > bande.SearchEdit.Right)   ' keypad beside the entry fields
+        Assert.Equal(New Drawing.Point(520, 0), bande.KeypadItem.Location)
+        Assert.True(bande.Keypad.Left > bande.SearchEdit.Right)   ' keypad beside the entry fields
         Assert.True(bande.SearchButton.Visible AndAlso bande.SaveButton.Visible)
 
         frmLetture.tipoLayout = cstTipoLayoutDefault
         Dim standard = Open()
         Assert.NotEqual(New Drawing.Size(960, 700), standard.Size)
-        Assert.Equal(New Drawing.Point(0, 124), standard.ScannerItem.Location)
-        Assert.True(standard.Scanner.Top > standard.SearchButton.Bottom)   ' keypad under the buttons
+        Assert.Equal(New Drawing.Point(0, 124), standard.KeypadItem.Location)
+        Assert.True(standard.Keypad.Top > standard.SearchButton.Bottom)   ' keypad under the buttons
     End Sub
 End Class
