@@ -5,21 +5,22 @@ Partial Public Class MainForm
     ''' </summary>
     Private _modified As Boolean = False
     ''' <summary>
-    ''' -1 means nothing is selected; SetSelectedIndex stores any value without range checks.
+    ''' -1 means no slot of the main window holds the form; SetSlotIndex stores any value without
+    ''' range checks.
     ''' </summary>
-    Private _selectedIndex As Integer = -1
+    Private _slotIndex As Integer = -1
 
     Friend Sub New()
         ' The Me.InitializeComponent call is required for Windows Forms designer support.
         Me.InitializeComponent()
     End Sub
 
-    Public Function GetSelectedIndex() As Integer
-        Return _selectedIndex
+    Public Function GetSlotIndex() As Integer
+        Return _slotIndex
     End Function
 
-    Public Sub SetSelectedIndex(ByVal Value As Integer)
-        _selectedIndex = Value
+    Public Sub SetSlotIndex(ByVal Value As Integer)
+        _slotIndex = Value
     End Sub
 
     Public Function GetModified() As Boolean

@@ -355,11 +355,11 @@ Public Class frmMain
                         Sub(closedSender As Object, closedArgs As System.Windows.Forms.FormClosedEventArgs)
                             Dim frmChiuso As MainForm = CType(closedSender, MainForm)
                             '-- svuoto memoria
-                            arrForm(frmChiuso.GetSelectedIndex()).Dispose()
-                            arrForm(frmChiuso.GetSelectedIndex()) = Nothing
+                            arrForm(frmChiuso.GetSlotIndex()).Dispose()
+                            arrForm(frmChiuso.GetSlotIndex()) = Nothing
                         End Sub
                     ' Set before Show, because the FormClosed handler reads this index.
-                    arrForm(slotLibero).SetSelectedIndex(slotLibero)
+                    arrForm(slotLibero).SetSlotIndex(slotLibero)
                     CType(arrForm(slotLibero), Form).Show()
 
                 Catch ex As Exception
