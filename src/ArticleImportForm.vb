@@ -125,11 +125,11 @@ Public NotInheritable Class ArticleImportForm
 
         ' These five names must match the strings checked in the validation and looked up in the
         ' import loop.
-        Dim listaColonne = New List(Of String)(New String() {"Codice",
+        Dim listaColonne = New String() {"Codice",
                                               "Descrizione",
                                               "Listino",
                                               "Giacenza",
-                                              "Barcode"}).ToArray()
+                                              "Barcode"}
 
 
         For Each colonna In listaColonne

@@ -225,7 +225,6 @@ Public NotInheritable Class Startup
         Try
             ' If ExceptionObject is not an Exception, the cast throws and the fallback message is
             ' shown.
-            Dim myex = CType(e.ExceptionObject, Exception)
             Dim myForm = New clsErrorHandler(ResourceStrings.jw(1331781859), CType(e.ExceptionObject, Exception))
             myForm.handleError(False)
         Catch

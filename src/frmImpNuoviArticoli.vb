@@ -1,6 +1,5 @@
 Imports System.Text
 Imports DevExpress.Xpo
-Imports synoTro.dbInventario
 Public Class frmImpNuoviArticoli
     Private baseDati As XPCollection(Of synoTro.xlsImp.impArticolo)
     Public Sub New()
@@ -39,8 +38,6 @@ Public Class frmImpNuoviArticoli
             '-----------------------------------------------------
             Startup.GetMainForm().showWaitForm()
             Startup.GetMainForm().setWaitDescription("Inizializzazione database in corso")
-
-            Dim oArt As New articolo(sess)
 
             If sess.Connection.GetType.Name.ToUpper = "sqliteconnection".ToUpper Then
                 sess.ExecuteNonQuery("PRAGMA journal_mode = DELETE;")

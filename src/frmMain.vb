@@ -320,7 +320,7 @@ Public Class frmMain
         For i = 0 To 10
             ' Matches on the form's Name property, so frmName must equal the Name set on that
             ' form.
-            If arrForm(i) IsNot Nothing AndAlso CType(arrForm(i), Control).Name = frmName Then
+            If arrForm(i) IsNot Nothing AndAlso arrForm(i).Name = frmName Then
                 Return i
             End If
         Next
@@ -360,7 +360,7 @@ Public Class frmMain
                         End Sub
                     ' Set before Show, because the FormClosed handler reads this index.
                     arrForm(slotLibero).SetSlotIndex(slotLibero)
-                    CType(arrForm(slotLibero), Form).Show()
+                    arrForm(slotLibero).Show()
 
                 Catch ex As Exception
                     Dim e As clsErrorHandler
@@ -372,7 +372,7 @@ Public Class frmMain
                 ' In its own Try so that a slot left empty by a failed open does not raise a
                 ' second error.
                 Try
-                    CType(arrForm(slotLibero), Form).Activate()
+                    arrForm(slotLibero).Activate()
                 Catch
                 End Try
             End If
