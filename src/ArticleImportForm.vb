@@ -295,7 +295,7 @@ Public NotInheritable Class ArticleImportForm
 
 #End Region
 
-    Private Sub frmOptions_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub ArticleImportForm_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         ' Hides the wait panel opened in the constructor once the form is on screen.
         Startup.GetMainForm().closeWaitForm()
     End Sub

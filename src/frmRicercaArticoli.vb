@@ -109,7 +109,7 @@ Public Class frmRicercaArticoli
     ''' <summary>
     ''' Mirrors the keys handled in FindControlKeyDown; change both together.
     ''' </summary>
-    Private Sub GridView_KeyDown(sender As Object, e As KeyEventArgs) Handles QuickSearch.KeyDown
+    Private Sub QuickSearch_KeyDown(sender As Object, e As KeyEventArgs) Handles QuickSearch.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
                 If ArticlesView.GetFocusedRow Is Nothing Then
